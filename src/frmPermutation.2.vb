@@ -7,6 +7,20 @@ Partial Public Class frmPermutation
 #End Region
 
 #Region "Cross-Thread Invoker Delegates"
+    Private Delegate Sub SetWorkspaceTextCallback(ByVal Value As String)
+    Private Delegate Sub SetOutputTextCallback(ByVal Value As String)
+    Private Delegate Sub SetlblPBPermutationStatusCallback(ByVal Value As Boolean)
+    Private Delegate Sub SetpbPermutationStatusCallback(ByVal Value As Boolean)
+    Private Delegate Sub SetlblPBPermuationTextStatusCallback(ByVal Value As Boolean)
+    Private Delegate Sub SetlblPBOverallTextStatusCallback(ByVal Value As Boolean)
+    Private Delegate Sub SetlblPBOverallStatusCallback(ByVal Value As Boolean)
+    Private Delegate Sub SetpbOverallStatusCallback(ByVal Value As Boolean)
+    Private Delegate Sub SetmniAOCRECCurveStatusCallback(ByVal Value As Boolean)
+    Private Delegate Sub SetmniRecCurveStatusCallback(ByVal Value As Boolean)
+    Private Delegate Sub SetmniRecReplicatesStatusCallback(ByVal Value As Boolean)
+    Private Delegate Sub SetPBPermutationValueCallback(ByVal Value As Integer)
+    Private Delegate Sub SetPBOverallValueCallback(ByVal Value As Integer)
+
     ''' <summary>
     ''' Each setter below may be called from the background worker. Invoke runs the setter again on
     ''' the UI thread and blocks the caller until it finishes.
@@ -178,12 +192,6 @@ Partial Public Class frmPermutation
             End If
         End If
     End Sub
-
-    ''' <summary>
-    ''' Compared only with 2, which decides whether the permutation bar also drives the taskbar
-    ''' progress.
-    ''' </summary>
-    Public DatasetLength As Integer
 
     ''' <summary>
     ''' Runs on every close request. While a test is running, only CloseWhatSoEver lets the form

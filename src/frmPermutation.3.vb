@@ -11,12 +11,6 @@ Partial Public Class frmPermutation
 #End Region
 
 #Region "Initialization"
-    ''' <summary>
-    ''' With bInvert True, each call toggles the window between its active and inactive caption
-    ''' states.
-    ''' </summary>
-    Private Declare Function FlashWindow Lib "user32.dll" (ByVal hwnd As IntPtr, ByVal bInvert As Boolean) As Boolean
-    Private MaxFlashWindowCount As Integer
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try

@@ -5,12 +5,6 @@ Imports RDotNet
 Partial Public Class frmPermutation
 	Inherits System.Windows.Forms.Form
 
-	Public n_NumberOfErrors As Integer
-	Private pValueRec As Double
-	Private MaxVerticalDevMainSample As Double
-	Private WilcoxonPvaue As Double
-	Private CombinationsCount As Decimal
-
 	Private Sub fncPermuation()
 
 		' Refuses a second run while one is active.

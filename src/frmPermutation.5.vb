@@ -8,10 +8,6 @@ Imports System.Text.RegularExpressions
 Partial Public Class frmPermutation
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    '''The name of the errors for the Factor Affecting Cost
-    ''' </summary>
-    Dim FactorAffectingCostErrorsName As String
 
     ''' <summary>
     ''' Colours the prediction-model report and workspace, and does nothing when

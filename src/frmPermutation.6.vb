@@ -17,6 +17,15 @@ Partial Public Class frmPermutation
 
 #Region "Partial Comparison Test"
 
+    ''' <summary>
+    ''' The shortcut of the parent item opens the Analysis menu at Partial Comparison, where the
+    ''' small or high projects variant is chosen.
+    ''' </summary>
+    Private Sub mniPartialComparison_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniPartialComparison.Click
+        mniActionsMenu.ShowDropDown()
+        mniPartialComparison.ShowDropDown()
+    End Sub
+
     Private Sub mniPartialComparisonForSmallProjects_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniPartialComparisonForSmallProjects.Click
 
         Try
@@ -412,8 +421,8 @@ Partial Public Class frmPermutation
             Dim MinAbsError As Decimal = Decimal.MinusOne
 
             Dim ColourMethod As String = ""
-            If TypeBox(strLanguage_Permutation(81), ColourMethod, False, RemMniHotLetter(mniBootstrapConfidenceIntervals)) = False Then Exit Sub
-            If TypeBox(strLanguage_Permutation(80), MaxAbsError, MinAbsError, False, RemMniHotLetter(mniBootstrapConfidenceIntervals)) = False Then Exit Sub
+            If TypeBox(strLanguage_Permutation(147), ColourMethod, False, RemMniHotLetter(mniBootstrapConfidenceIntervals)) = False Then Exit Sub
+            If TypeBox(strLanguage_Permutation(97), MaxAbsError, MinAbsError, False, RemMniHotLetter(mniBootstrapConfidenceIntervals)) = False Then Exit Sub
 
             ' CInt rounds a Decimal to the nearest integer, taking the even one on a tie. For
             ' example, 2.5 becomes 2, 3.5 becomes 4, and -1 stays -1.

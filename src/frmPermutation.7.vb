@@ -9,7 +9,6 @@ Imports StatREC.modFunctions
 Partial Public Class frmPermutation
     Inherits System.Windows.Forms.Form
 
-    Private CurrentColumnIndex As Integer
 
 #Region "Scott Knott - Actual SubMenu"
     Private Sub ScottKnottActualSub()
@@ -433,6 +432,10 @@ Partial Public Class frmPermutation
     ''' Applies font style and colours to every match in the box while leaving the user's selection
     ''' where it was.
     ''' </summary>
+    Private Sub ColouriseRTB(ByVal rtb As RichTextBox, ByVal ColourizeableText As String, ByVal rtbFontStyle As FontStyle, ByVal rtbColour As Color)
+        ColouriseRTB(rtb, ColourizeableText, rtbFontStyle, rtbColour, Control.DefaultBackColor)
+    End Sub
+
     Private Sub ColouriseRTB(ByVal rtb As RichTextBox, ByVal ColourizeableText As String, _
                              ByVal rtbFontStyle As FontStyle, ByVal rtbColour As Color, _
                              ByVal rtbBackColour As Color, Optional ByVal iLengthDeviation As Integer = 0, _

@@ -1,7 +1,7 @@
 Imports System.Threading
 Imports System.ComponentModel
 Imports RDotNet
-Imports Excel
+Imports Excel = ExcelDataReader
 Imports System.IO
 Imports System.Math
 Imports Microsoft.WindowsAPICodePack.Dialogs

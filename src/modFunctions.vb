@@ -268,7 +268,7 @@ Module modFunctions
                         Dim strArPossiblePaths() As String = {"%ProgramFiles%\R\", "C:\Progs\R", "C:\Program Files\R\", "C:\Program Files (x86)\R\"}
                         Dim strArRVersions() As String = {}
 
-                        For Each str In strArPossiblePaths
+                        For Each str As String In strArPossiblePaths
                             If IO.Directory.Exists(doProperPathName(doResolveWildNames(str, False))) Then
                                 strArRVersions = IO.Directory.GetDirectories(doProperPathName(doResolveWildNames(str, False)))
                                 Exit For
@@ -413,8 +413,8 @@ Module modFunctions
                 ' Swaps therefore never accumulate across passes, and the observed errors stay
                 ' untouched. f_DataSet must already hold at least T_Repetition + 1 entries, each
                 ' with two inner arrays of n_NumberOfErrors values.
-                f_DataSet(MODi)(0) = CType(f_DataSet(0)(0).Clone, Double())
-                f_DataSet(MODi)(1) = CType(f_DataSet(0)(1).Clone, Double())
+                f_DataSet(MODi)(0) = CType(f_DataSet(0)(st).Clone, Double())
+                f_DataSet(MODi)(1) = CType(f_DataSet(0)(nd).Clone, Double())
 
                 For i As Int32 = 0 To n_NumberOfErrors - 1
                     ' Next(2) yields 0 or 1, so each pair is swapped independently with
@@ -656,6 +656,73 @@ Module modFunctions
             .mniRecCurve.Enabled = True 'Enable the menu
         End With
 
+    End Sub
+
+    ''' <summary>
+    ''' Draws the REC curves of the permuted replicates (Permutation1Set1 ... in R) behind the REC
+    ''' curves of the two data sets. The label and limits are asked as in fncRECCurve.
+    ''' </summary>
+    Public Sub RecReplicates(ByVal frm As frmPermutation)
+        Try
+            With frm
+                .mniRecReplicates.Enabled = False        'Disable the menu
+                Dim strYLab As String = String.Empty
+
+                If TypeBox(.strLanguage_Permutation(84), strYLab, False, RemMniHotLetter(.mniPredictionModels), False, True, -1, -1, False, False, False, 0, 0, True) Then
+                    Dim xlimBegin As Decimal
+                    Dim xlimEnd As Decimal
+
+                    If TypeBox(.strLanguage_Permutation(97), xlimBegin, xlimEnd, False, RemMniHotLetter(.mniPredictionModels), -1, -1, 0, 0, True) Then
+                        RSource(strFunctions & "[Graph] Rec Replicates.txt", 2, _
+                                {"{YLab}", strYLab, "{xLimBegin}", xlimBegin.ToString, "{xLimEnd}", xlimEnd.ToString, _
+                                 "{Name1}", .DatasetNames(0), "{Name2}", .DatasetNames(1)}, True)
+                    End If
+                End If
+
+                .mniRecReplicates.Enabled = True 'Enable the menu
+            End With
+        Catch ex As Exception
+            frm.mniRecReplicates.Enabled = True
+            CreateCrashFile(ex, True, "", MsgBoxStyle.Exclamation)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Draws the REC curve of every data set with its area over the curve (AOC) in the legend,
+    ''' through the functions of "[Function] REC Curve for AOC.txt".
+    ''' </summary>
+    Public Sub RecAocCurves(ByVal frm As frmPermutation)
+        Try
+            With frm
+                .mniAOCRECCurve.Enabled = False        'Disable the menu
+                Dim strYLab As String = String.Empty
+
+                If TypeBox(.strLanguage_Permutation(84), strYLab, False, RemMniHotLetter(.mniPredictionModels), False, True, -1, -1, False, False, False, 0, 0, True) Then
+                    Dim xlimBegin As Decimal
+                    Dim xlimEnd As Decimal
+
+                    If TypeBox(.strLanguage_Permutation(97), xlimBegin, xlimEnd, False, RemMniHotLetter(.mniPredictionModels), -1, -1, 0, 0, True) Then
+                        Dim strSets As String = String.Empty
+                        Dim strNames As String = String.Empty
+
+                        'Set1, Set2, ... and "name1", "name2", ... in DatasetNames order
+                        For i As Int32 = 0 To .DatasetLength - 1
+                            strSets &= "Set" & (i + 1) & ", "
+                            strNames &= """" & .DatasetNames(i) & """, "
+                        Next
+
+                        RSource(strFunctions & "[Graph] AOC Rec Curve.txt", 2, _
+                                {"{Sets}", strSets.Substring(0, strSets.Length - 2), "{Names}", strNames.Substring(0, strNames.Length - 2), _
+                                 "{YLab}", strYLab, "{xLimBegin}", xlimBegin.ToString, "{xLimEnd}", xlimEnd.ToString}, True)
+                    End If
+                End If
+
+                .mniAOCRECCurve.Enabled = True 'Enable the menu
+            End With
+        Catch ex As Exception
+            frm.mniAOCRECCurve.Enabled = True
+            CreateCrashFile(ex, True, "", MsgBoxStyle.Exclamation)
+        End Try
     End Sub
 
 

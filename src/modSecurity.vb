@@ -171,7 +171,7 @@ Friend Module modSecurity
             Registry.SetValue(strProgramRegistryKeyName, strTelephoneValueName, UserLandlineNumber)
             Registry.SetValue(strProgramRegistryKeyName, strMobileValueName, UserMobileNumber)
             System.IO.Directory.CreateDirectory(strLicensePath)
-            WriteText(strLicenseFile, ArrayBox(New String() {"LisensedTo=" & UserName, "SerialNumber=" & SerialNumber}, vbTab), System.Text.Encoding.UTF8, "Write", False, 1, False, 1)
+            WriteText(strLicenseFile, ArrayBox(New String() {"005LisensedTo=" & UserName, "006SerialNumber=" & SerialNumber}, vbCrLf), System.Text.Encoding.UTF8, "Write", False, 1, False, 1)
 
             UpdateLastAccessedPointToRegistryAndHDD()
         Catch ex As Exception

@@ -1,0 +1,7 @@
+# Residual: actual - prediction
+CompRES <- function(ActualEffort, Prediction) {
+  n <- min(length(ActualEffort), length(Prediction))
+  y <- ActualEffort[seq_len(n)]
+  p <- Prediction[seq_len(n)]
+  y - p
+}
