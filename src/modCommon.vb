@@ -172,7 +172,8 @@ Module modCommon
                     MsgBox(strModLanguage(57) & strFile, MsgBoxStyle.Exclamation)
                     Continue For
                 End If
-                For c As Integer = 0 To Rows(0).Length - 1
+                For Column As Integer = 0 To Rows(0).Length - 1
+                    Dim c As Integer = Column
                     Names.Add(Rows(0)(c))
                     Columns.Add(Rows.Skip(1).Select(Function(r) If(c < r.Length, r(c), "")).ToArray)
                 Next
