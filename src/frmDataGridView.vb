@@ -9,8 +9,11 @@ Public Class frmDataGridView
         UpdateCounters()
     End Sub
 
-    ''' <summary> Each counter label is its caption entry followed by the value. </summary>
-    Private Sub UpdateCounters() Handles dgvDataGrid.SelectionChanged, dgvDataGrid.CurrentCellChanged, dgvDataGrid.DataBindingComplete
+    ''' <summary>
+    ''' Each counter label is its caption entry followed by the value. MouseUp and KeyUp are handled
+    ''' too, since under Mono some selections (select all, drag) raise no SelectionChanged.
+    ''' </summary>
+    Private Sub UpdateCounters() Handles dgvDataGrid.SelectionChanged, dgvDataGrid.CurrentCellChanged, dgvDataGrid.DataBindingComplete, dgvDataGrid.MouseUp, dgvDataGrid.KeyUp
         If strLanguage_DataGridView Is Nothing Then Exit Sub
         Dim Cells As List(Of DataGridViewCell) = dgvDataGrid.SelectedCells.Cast(Of DataGridViewCell).ToList
         Dim Sum As Double = Cells.Where(Function(c) Not IsDBNull(c.Value) AndAlso IsNumeric(c.Value)).Sum(Function(c) CDbl(c.Value))
