@@ -1,16 +1,16 @@
 ' RDotNet replacement for StatREC. It stands in for R.NET (RDotNet.dll), which embeds R.dll in the
 ' process and is not served here. Only the members StatREC calls are provided. Initialize starts
-' Debian's R as one child process, "R --vanilla --slave --interactive", and talks to it over its
-' standard input and output:
-' - every request is one R call whose arguments travel as hex bytes: doubles as their 8 IEEE bytes
-'   (exact, NA/NaN/Inf included), strings and code as UTF-8; so R's line editor, which reads the
-'   requests, only ever sees plain lines, each a complete call (long values are sent in pieces
-'   first), as R re-reads a call that spans lines at every new line;
-' - the reply comes back the same way on a line holding a marker unique to the session; all other
-'   output (R's echo of the requests, print()/cat() of user code) is dropped, as nothing shows
-'   R.NET's console output in a window program either;
+' Debian's R as one child process, "R --no-readline --vanilla --slave --interactive", and talks to
+' it over its standard input and output:
+' - every request is one line holding one R call whose arguments travel as hex bytes: doubles as
+'   their 8 IEEE bytes (exact, NA/NaN/Inf included), strings and code as UTF-8. R reads console
+'   lines of up to 4096 bytes, and without readline it takes a line only as it arrives, so long
+'   values go ahead in pieces, one line and one reply each;
+' - each reply comes back the same way on a line holding a marker unique to the session; other
+'   output (print()/cat() of the user's code) is passed to the console, as R.NET does;
 ' - R catches errors itself (tryCatch) and the reply turns them into an EvaluationException;
-' - interactive R keeps handling its X11 plot windows while it waits for the next request;
+' - interactive R keeps handling its X11 plot windows while it waits for the next request
+'   (--no-readline comes before --interactive, or Debian's R still uses readline, which echoes);
 ' - a lock makes calls from the permutation worker thread safe;
 ' - source() is wrapped (in an environment on the search path, not in globalenv) so that Windows
 '   paths with backslashes work, as R for Windows takes them;
@@ -36,46 +36,45 @@ Namespace RDotNet
     Public Class REngine
         Private proc As Process
         Private input As StreamWriter
-        Private lines As New Concurrent.BlockingCollection(Of String)
+        Private replies As New Concurrent.BlockingCollection(Of String)
         Private ReadOnly sync As New Object
         Private ReadOnly token As String = Guid.NewGuid.ToString("N")
+        Private slotCount As Integer
 
-        ' R code run once at start. It must not hold the whole marker, since R echoes what it reads.
+        ' R code run once at start, sent as one line: statements end with ";" and hold no comments.
         Private Const Setup As String = "local({
-  e <- attach(NULL, name = 'RDotNet')
-  m <- paste0('@@RDN', '{ID}')
-  unhex <- function(h) { h <- paste(h, collapse = ''); if (!nzchar(h)) return(raw(0))
-    as.raw(strtoi(substring(h, seq(1, nchar(h), 2), seq(2, nchar(h), 2)), 16L)) }
-  hex <- function(r) paste(as.character(r), collapse = '')
-  utf8 <- function(r) { s <- rawToChar(r); Encoding(s) <- 'UTF-8'; s }
-  slots <- new.env()
-  e$.rdn_put <- function(k, h) assign(k, c(slots[[k]], h), envir = slots)
-  e$.rdn_slot <- function(k) slots[[k]]
+  e <- attach(NULL, name = 'RDotNet');
+  m <- '@@RDN{ID}';
+  slots <- new.env();
+  unhex <- function(h) { h <- paste(h, collapse = ''); if (!nzchar(h)) return(raw(0));
+    as.raw(strtoi(substring(h, seq(1, nchar(h), 2), seq(2, nchar(h), 2)), 16L)) };
+  hex <- function(r) paste(as.character(r), collapse = '');
+  utf8 <- function(r) { s <- rawToChar(r); Encoding(s) <- 'UTF-8'; s };
   reply <- function(f) {
     r <- tryCatch({
-      v <- f()
-      if (is.factor(v)) v <- as.character(v)
+      v <- f();
+      if (is.factor(v)) v <- as.character(v);
       if (is.atomic(v) && (is.numeric(v) || is.logical(v)))
         paste('N', paste(if (is.matrix(v)) dim(v) else length(v), collapse = ','),
               hex(writeBin(as.double(v), raw(), endian = 'little')))
       else if (is.character(v))
         paste(c('C', ifelse(is.na(v), 'NA', paste0('x', vapply(v, function(s) hex(charToRaw(enc2utf8(s))), '')))), collapse = ' ')
       else 'O'
-    }, error = function(err) paste('E', hex(charToRaw(enc2utf8(conditionMessage(err))))))
-    rm(list = ls(slots), envir = slots)
-    cat(m, ' ', r, '\n', sep = ''); flush(stdout()); invisible()
-  }
-  e$.rdn_num <- function(h, d = NULL) { r <- unhex(h)
-    x <- readBin(r, 'double', n = length(r) %/% 8, endian = 'little'); if (length(d) == 2) dim(x) <- d; x }
+    }, error = function(err) paste('E', hex(charToRaw(enc2utf8(conditionMessage(err))))));
+    cat(m, ' ', r, '\n', sep = ''); flush(stdout()); invisible() };
+  e$.rdn_put <- function(k, h) reply(function() { assign(k, c(slots[[k]], h), envir = slots); NULL });
+  e$.rdn_slot <- function(k) { h <- slots[[k]]; rm(list = k, envir = slots); h };
+  e$.rdn_num <- function(h, d = NULL) { r <- unhex(h);
+    x <- readBin(r, 'double', n = length(r) %/% 8, endian = 'little'); if (length(d) == 2) dim(x) <- d; x };
   e$.rdn_chr <- function(h) vapply(strsplit(paste(h, collapse = ''), ',', fixed = TRUE)[[1]],
-    function(s) if (s == 'NA') NA_character_ else utf8(unhex(substring(s, 2))), '', USE.NAMES = FALSE)
-  e$.rdn_eval <- function(h) reply(function() { v <- NULL
-    for (x in parse(text = utf8(unhex(h)), keep.source = FALSE)) v <- eval(x, globalenv()); v })
-  e$.rdn_get <- function(h) reply(function() get(utf8(unhex(h)), envir = globalenv()))
-  e$.rdn_set <- function(h, v) reply(function() { assign(utf8(unhex(h)), v, envir = globalenv()); NULL })
-  e$source <- function(file, ...) base::source(if (is.character(file)) gsub('\\', '/', file, fixed = TRUE) else file, ...)
-  reply(function() NULL)
-})"
+    function(s) if (s == 'NA') NA_character_ else utf8(unhex(substring(s, 2))), '', USE.NAMES = FALSE);
+  e$.rdn_eval <- function(h) reply(function() { v <- NULL;
+    for (x in parse(text = utf8(unhex(h)), keep.source = FALSE)) v <- eval(x, globalenv()); v });
+  e$.rdn_get <- function(h) reply(function() get(utf8(unhex(h)), envir = globalenv()));
+  e$.rdn_set <- function(h, v) reply(function() { assign(utf8(unhex(h)), v, envir = globalenv()); NULL });
+  e$source <- function(file, local = FALSE, ...) base::source(if (is.character(file)) gsub('\\', '/', file, fixed = TRUE) else file,
+    if (isTRUE(local)) parent.frame() else local, ...);
+  reply(function() NULL) })"
 
         Public Shared Function CreateInstance(ByVal id As String, Optional ByVal dll As String = Nothing) As REngine
             Return New REngine
@@ -83,28 +82,29 @@ Namespace RDotNet
 
         Public Sub Initialize()
             SyncLock sync
-                Dim psi As New ProcessStartInfo("R", "--vanilla --slave --interactive")
+                Dim psi As New ProcessStartInfo("R", "--no-readline --vanilla --slave --interactive")
                 psi.UseShellExecute = False
                 psi.RedirectStandardInput = True
                 psi.RedirectStandardOutput = True
                 psi.StandardOutputEncoding = New UTF8Encoding(False)
                 proc = Process.Start(psi)
                 input = New StreamWriter(proc.StandardInput.BaseStream, New UTF8Encoding(False))
-                ' R's output is read on another thread, so that a long request echoed back cannot block R.
-                ' Only reply lines are kept.
+                ' R's output is read on another thread, where reply lines are queued for Run.
                 AddHandler proc.OutputDataReceived, AddressOf OutputLine
                 proc.BeginOutputReadLine()
                 AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf StopR
-                Run(New StringBuilder, Setup.Replace(vbCr, "").Replace("{ID}", token))
+                Run(New List(Of String), Setup.Replace(vbCr, "").Replace(vbLf, " ").Replace("{ID}", token))
             End SyncLock
         End Sub
 
         Private Sub OutputLine(ByVal sender As Object, ByVal e As DataReceivedEventArgs)
             If e.Data Is Nothing Then
-                lines.CompleteAdding()
-            ElseIf e.Data.Contains("@@RDN" & token) Then
-                lines.Add(e.Data.Substring(e.Data.IndexOf("@@RDN" & token) + 5 + token.Length).Trim)
+                replies.CompleteAdding()
+                Return
             End If
+            Dim i As Integer = e.Data.IndexOf("@@RDN" & token)
+            If i <> 0 Then Console.WriteLine(e.Data.Substring(0, If(i < 0, e.Data.Length, i)))
+            If i >= 0 Then replies.Add(e.Data.Substring(i + 5 + token.Length).Trim)
         End Sub
 
         Private Sub StopR(ByVal sender As Object, ByVal e As EventArgs)
@@ -115,26 +115,22 @@ Namespace RDotNet
         End Sub
 
         Public Function Evaluate(ByVal statement As String) As SymbolicExpression
-            Dim pre As New StringBuilder
+            Dim pre As New List(Of String)
             Return Run(pre, ".rdn_eval(" & Lit(Utf8Hex(statement.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf)), pre) & ")")
         End Function
 
         Public Function GetSymbol(ByVal name As String) As SymbolicExpression
-            Dim pre As New StringBuilder
+            Dim pre As New List(Of String)
             Return Run(pre, ".rdn_get(" & Lit(Utf8Hex(name), pre) & ")")
         End Function
 
         Public Sub SetSymbol(ByVal name As String, ByVal expression As SymbolicExpression)
             Dim value As String
-            Dim pre As New StringBuilder
+            Dim pre As New List(Of String)
             If expression.Nums IsNot Nothing Then
-                Dim sb As New StringBuilder
-                For Each d As Double In expression.Nums
-                    For Each b As Byte In BitConverter.GetBytes(d)
-                        sb.Append(b.ToString("x2"))
-                    Next
-                Next
-                value = ".rdn_num(" & Lit(sb.ToString, pre)
+                Dim bytes(8 * expression.Nums.Length - 1) As Byte
+                Buffer.BlockCopy(expression.Nums, 0, bytes, 0, bytes.Length)
+                value = ".rdn_num(" & Lit(BitConverter.ToString(bytes).Replace("-", ""), pre)
                 If expression.Dims IsNot Nothing Then value &= ", c(" & expression.Dims(0) & ", " & expression.Dims(1) & ")"
                 value &= ")"
             ElseIf expression.Strs IsNot Nothing Then
@@ -161,14 +157,17 @@ Namespace RDotNet
             Return New CharacterVector(Me, values)
         End Function
 
-        ' Sends one request (the pieces, then the call) and waits for its reply line.
-        Private Function Run(ByVal pre As StringBuilder, ByVal request As String) As SymbolicExpression
+        ' Sends the pieces, then the call, each line after the reply to the one before.
+        Private Function Run(ByVal pre As List(Of String), ByVal request As String) As SymbolicExpression
             Dim reply As String = Nothing
+            pre.Add(request)
             SyncLock sync
-                If proc Is Nothing OrElse lines.IsCompleted Then Throw New EvaluationException("R is not running.")
-                input.Write(pre.ToString & request & vbLf)
-                input.Flush()
-                If Not lines.TryTake(reply, Threading.Timeout.Infinite) Then Throw New EvaluationException("R has stopped.")
+                For Each line As String In pre
+                    If proc Is Nothing OrElse replies.IsCompleted Then Throw New EvaluationException("R is not running.")
+                    input.Write(line & vbLf)
+                    input.Flush()
+                    If Not replies.TryTake(reply, Threading.Timeout.Infinite) Then Throw New EvaluationException("R has stopped.")
+                Next
             End SyncLock
 
             Dim f() As String = reply.Split(" "c)
@@ -194,23 +193,19 @@ Namespace RDotNet
             End Select
         End Function
 
-        ' A hex string as an R value: inline when short, else sent ahead in pieces of at most 4000
-        ' characters (R reads console lines of up to 4096 bytes) and named by a slot.
-        Private Shared Function Lit(ByVal hex As String, ByVal pre As StringBuilder) As String
-            If hex.Length <= 1000 Then Return """" & hex & """"
-            Dim slot As String = "'s" & pre.Length & "'"
+        ' A hex string as an R value: inline when short, else sent ahead in pieces of 4000
+        ' characters to a slot that the call then reads.
+        Private Function Lit(ByVal hex As String, ByVal pre As List(Of String)) As String
+            If hex.Length <= 1000 Then Return "'" & hex & "'"
+            Dim slot As String = "'s" & Threading.Interlocked.Increment(slotCount) & "'"
             For i As Integer = 0 To hex.Length - 1 Step 4000
-                pre.Append(".rdn_put(" & slot & ", '" & hex.Substring(i, Math.Min(4000, hex.Length - i)) & "')" & vbLf)
+                pre.Add(".rdn_put(" & slot & ", '" & hex.Substring(i, Math.Min(4000, hex.Length - i)) & "')")
             Next
             Return ".rdn_slot(" & slot & ")"
         End Function
 
         Private Shared Function Utf8Hex(ByVal s As String) As String
-            Dim sb As New StringBuilder
-            For Each b As Byte In Encoding.UTF8.GetBytes(s)
-                sb.Append(b.ToString("x2"))
-            Next
-            Return sb.ToString
+            Return BitConverter.ToString(Encoding.UTF8.GetBytes(s)).Replace("-", "")
         End Function
 
         Private Shared Function FromHex(ByVal hex As String) As Byte()
@@ -260,22 +255,6 @@ Namespace RDotNet
             MyBase.New(engine, New List(Of Double)(values).ToArray, Nothing, Nothing)
         End Sub
 
-        Public ReadOnly Property Length As Integer
-            Get
-                Return Nums.Length
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal index As Integer) As Double
-            Get
-                Return Nums(index)
-            End Get
-        End Property
-
-        Public Function ToArray() As Double()
-            Return CType(Nums.Clone, Double())
-        End Function
-
         Public Function GetEnumerator() As IEnumerator(Of Double) Implements IEnumerable(Of Double).GetEnumerator
             Return CType(Nums, IEnumerable(Of Double)).GetEnumerator
         End Function
@@ -292,22 +271,6 @@ Namespace RDotNet
         Public Sub New(ByVal engine As REngine, ByVal values As IEnumerable(Of String))
             MyBase.New(engine, Nothing, New List(Of String)(values).ToArray, Nothing)
         End Sub
-
-        Public ReadOnly Property Length As Integer
-            Get
-                Return Strs.Length
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal index As Integer) As String
-            Get
-                Return Strs(index)
-            End Get
-        End Property
-
-        Public Function ToArray() As String()
-            Return CType(Strs.Clone, String())
-        End Function
 
         Public Function GetEnumerator() As IEnumerator(Of String) Implements IEnumerable(Of String).GetEnumerator
             Return CType(Strs, IEnumerable(Of String)).GetEnumerator
