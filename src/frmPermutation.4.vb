@@ -470,6 +470,7 @@ Partial Public Class frmPermutation
 
 		If e.Error IsNot Nothing Then
 
+			isPermutating = False
 			CreateCrashFile(e.Error, True, "", MsgBoxStyle.Exclamation)
 
 		Else

@@ -111,7 +111,7 @@ Module modFunctions
 
     ''' <summary>
     ''' Installs each named CRAN package not yet listed in "Downloaded Libraries.ini", then rewrites
-    ''' that list tab-separated. The list records that install.packages was called, not that the
+    ''' that list one name per line. The list records that install.packages was called, not that the
     ''' package loads.
     ''' </summary>
     Sub DownloadRLibraries(ByVal LibraryNames() As String, Optional ByVal ForceDownload As Boolean = False)
@@ -129,7 +129,7 @@ Module modFunctions
             End If
         Next
 
-        WriteText(strFunctions & "Downloaded Libraries.ini", ArrayBox(lstDownloaded, vbTab), System.Text.Encoding.UTF8, "Write", False, 1, False, 1)
+        WriteText(strFunctions & "Downloaded Libraries.ini", ArrayBox(lstDownloaded, vbCrLf), System.Text.Encoding.UTF8, "Write", False, 1, False, 1)
     End Sub
 
     Public Sub Clear_Aux_Files()

@@ -67,7 +67,7 @@ Friend Module modSecurity
     Public Const strLastAccessedDateValueName As String = "Point of Entry"
 
     'Generation
-    Public strLicensePath As String = Environment.GetFolderPath(Environment.SpecialFolder.Windows).ToString & "\" & IniChars & "\"
+    Public strLicensePath As String = {Environment.GetFolderPath(Environment.SpecialFolder.Windows), Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)}.First(Function(f) f <> "") & "\" & IniChars & "\"
     Public strLicenseFile As String = strLicensePath & "License.lcs"
     Public strSecurityTimeFile As String = strLicensePath & "etad.dtp"
     Public strSentSecEmail As String = strLicensePath & "Config.xml"

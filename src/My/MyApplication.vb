@@ -6,6 +6,12 @@ Namespace My
             LoadSettingsAndLanguage()
             isInternetAvailable = CheckInternetAvailability(MainFolderOnline)
         End Sub
+
+        ''' <summary> A failure that no handler caught is reported like the others, and the program goes on. </summary>
+        Private Sub MyApplication_UnhandledException(sender As Object, e As ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
+            CreateCrashFile(e.Exception, True, "", MsgBoxStyle.Exclamation)
+            e.ExitApplication = False
+        End Sub
     End Class
 
 End Namespace

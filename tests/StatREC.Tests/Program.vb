@@ -20,7 +20,8 @@ Public Module Program
     ''' <summary> Opens a workspace as the main window does, with these command-line data files. </summary>
     Public Function OpenWorkspace(ByVal ParamArray Files() As String) As frmPermutation
         Start()
-        Dim Workspace As New frmPermutation With {.Args = {"StatREC.exe"}.Concat(Files).ToArray}
+        ' A workspace left open by a test closes without asking when the test run ends.
+        Dim Workspace As New frmPermutation With {.Args = {"StatREC.exe"}.Concat(Files).ToArray, .CloseWhatSoEver = True}
         Workspace.Show()
         Return Workspace
     End Function
