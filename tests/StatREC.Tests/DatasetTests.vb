@@ -115,6 +115,15 @@ Public Class DatasetTests
                 Ui.WaitForAnswers()
                 Assert.Equal(Before, Dump(ws.dtVariables))
             Next
+
+            ' The output export writes the file that its message names.
+            Dim OutputFile As String = Path.Combine(Folder, "output.txt")
+            ws.rtbOutput.Text = "Results" & vbLf & "p-value: 0.01"
+            Ui.Dialog(Of Form)(Sub(f) ChooseFile(f, OutputFile)).Message(DialogResult.OK)
+            ws.mniEOutputTXT.PerformClick()
+            Ui.WaitForAnswers()
+            Assert.EndsWith(OutputFile, Ui.Messages.Last)
+            Assert.Equal(ws.rtbOutput.Text, File.ReadAllText(OutputFile))
             Assert.Empty(Ui.Unexpected)
         End Using
     End Sub

@@ -2,12 +2,19 @@ Imports System.IO
 
 Public Class WindowTests
     <Fact>
-    Public Sub MainWindowOpensEachWindowInEnglishAndAWorkspaceWithR()
+    Public Sub MainWindowStartsAsTrialAndOpensEachWindowInEnglishAndAWorkspaceWithR()
         Start()
         Using Ui As New Ui, Main As New frmMain
             Ui.Message(DialogResult.Yes)
             Main.Show()
             Ui.WaitForAnswers()
+            Assert.True(Main.TRIAL)
+            Assert.Contains("trial", Ui.Messages(0), StringComparison.OrdinalIgnoreCase)
+            Assert.Equal("Settings", Main.cmdSettings.Text.Replace("&", ""))
+            Main.txtCommands.Text = "no such command"
+            Main.cmdGo.PerformClick()
+            Assert.True(Main.lblUnknownCmd.Visible)
+
             Dim Captions As New List(Of String)
             For Each Command As String In {"settings", "help", "about", "presentation", "welcome", "skins", "database", "suggest"}
                 Ui.Dialog(Of Form)(Sub(f)
@@ -23,6 +30,7 @@ Public Class WindowTests
             Assert.Equal({"frmSettings: Settings", "frmHelp: Help", "frmAbout: About StatREC", "frmPresentation", "frmFirstTime: Welcome to StatREC",
                           "frmSkinCreator: Skin Creator", "frmDatabaseMaintenance: Database Maintenance", "frmSuggestionAndComplaint: Suggestion or Complaint"}, Captions)
 
+            Assert.False(Main.lblUnknownCmd.Visible)
             Main.btnPermutation.PerformClick()
             Using ws As frmPermutation = Application.OpenForms.OfType(Of frmPermutation).Single
                 Assert.True(ws.Visible)
