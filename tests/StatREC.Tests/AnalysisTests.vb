@@ -110,6 +110,10 @@ Public Class AnalysisTests
     Public Sub PartialComparisonForSmallAndLargeProjectsAndPlots()
         Using Ui As New Ui
             Dim ws As frmPermutation = OpenWorkspace(PredictionModelsTests.Dataset())
+            ' Its Ctrl+C shortcut opens the Partial Comparison menu at the two variants.
+            ws.mniPartialComparison.PerformClick()
+            Assert.True(ws.mniPartialComparison.DropDown.Visible)
+            ws.mniActionsMenu.HideDropDown()
             For Each Item As ToolStripMenuItem In {ws.mniPartialComparisonForSmallProjects, ws.mniPartialComparisonForHighProjects}
                 Ui.Dialog(Of frmPartialComparisonDialog)(Sub(f)
                                                              Pick(f.lsbVariables, 1, f.btnLoadIndicatorVariable)
