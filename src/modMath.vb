@@ -24,7 +24,7 @@ Module modMath
     ''' The upper triangle of pairwise values, row r and column c holding the value of the pair
     ''' (r, c) for r &lt; c, in the order (1,2), (1,3), ..., (2,3), ... A value at or below
     ''' Threshold is written as its full text followed by "*"; the others are rounded to Digits.
-    ''' The first row and column hold the names. CopyData receives the table's lines.
+    ''' The first row and column hold the names.
     ''' </summary>
     Public Function TriangleMatrix(ByVal Names() As String, ByVal Values() As Double, ByVal Width As Integer, ByVal Digits As Integer,
                                    ByVal Threshold As Double, Optional ByRef CopyData As List(Of String) = Nothing) As String(,)
@@ -46,7 +46,6 @@ Module modMath
                 End If
             Next
         Next
-        CopyData = ArrayBox(Table, vbTab).Split({vbCrLf}, StringSplitOptions.None).ToList
         Return Table
     End Function
 End Module

@@ -15,6 +15,13 @@ Public Class AnalysisTests
         Return PredictionModelsTests.ValueAfter(ws.rtbOutput.Text, ws.strLanguage_Permutation(Label).Replace("{ArErrors}", Model))
     End Function
 
+    ''' <summary> Clicks a REC graph item, typing the x-axis label and its upper limit when asked; True when it plotted. </summary>
+    Private Shared Function PlotsWithLimit(ByVal Ui As Ui, ByVal Item As ToolStripMenuItem, ByVal Limit As String) As Boolean
+        PredictionModelsTests.Type(Ui, "MRE")
+        PredictionModelsTests.Type(Ui, Limit)
+        Return PredictionModelsTests.Plots(Ui, Item)
+    End Function
+
     ''' <summary> Clicks the analysis item; every window it opens must have been expected. </summary>
     Private Shared Sub Run(ByVal Ui As Ui, ByVal Item As ToolStripMenuItem)
         Item.PerformClick()
@@ -136,9 +143,7 @@ Public Class AnalysisTests
                 Assert.InRange(Value(ws, 165), 0.0, 0.05)
 
                 Assert.True(PredictionModelsTests.Plots(Ui, ws.mniPartialComparisonPermutationDistribution), "Permutation Distribution")
-                PredictionModelsTests.Type(Ui, "MRE")
-                PredictionModelsTests.Type(Ui, "4")
-                Assert.True(PredictionModelsTests.Plots(Ui, ws.mniPartialComparisonPartialRECCurves), "Partial REC Curves")
+                Assert.True(PlotsWithLimit(Ui, ws.mniPartialComparisonPartialRECCurves, "4"), "Partial REC Curves")
             Next
             PredictionModelsTests.Done(Ui, ws)
         End Using
@@ -200,12 +205,8 @@ Public Class AnalysisTests
             Assert.NotEqual(a, c)
             Assert.InRange(Value(ws, 135), 0.0, 0.05)
 
-            PredictionModelsTests.Type(Ui, "MRE")
-            PredictionModelsTests.Type(Ui, "4")
-            Assert.True(PredictionModelsTests.Plots(Ui, ws.mniScottKnottClustersRECCurves), "Clusters")
-            PredictionModelsTests.Type(Ui, "MRE")
-            PredictionModelsTests.Type(Ui, "0")
-            Assert.True(PredictionModelsTests.Plots(Ui, ws.mniScottKnottPredictionModelsRECCurves), "Prediction Models")
+            Assert.True(PlotsWithLimit(Ui, ws.mniScottKnottClustersRECCurves, "4"), "Clusters")
+            Assert.True(PlotsWithLimit(Ui, ws.mniScottKnottPredictionModelsRECCurves, "0"), "Prediction Models")
             PredictionModelsTests.Done(Ui, ws)
         End Using
     End Sub
@@ -231,12 +232,8 @@ Public Class AnalysisTests
             Assert.NotEqual(l0, l2)
             Assert.InRange(Value(ws, 150), 0.0, 0.05)
 
-            PredictionModelsTests.Type(Ui, "MRE")
-            PredictionModelsTests.Type(Ui, "4")
-            Assert.True(PredictionModelsTests.Plots(Ui, ws.mniSKFactorsAffectingCostClustersGraph), "Clusters")
-            PredictionModelsTests.Type(Ui, "MRE")
-            PredictionModelsTests.Type(Ui, "0")
-            Assert.True(PredictionModelsTests.Plots(Ui, ws.mniSKFactorsAffectingCostMultipleFactorLevelsGraph), "Factor levels")
+            Assert.True(PlotsWithLimit(Ui, ws.mniSKFactorsAffectingCostClustersGraph, "4"), "Clusters")
+            Assert.True(PlotsWithLimit(Ui, ws.mniSKFactorsAffectingCostMultipleFactorLevelsGraph, "0"), "Factor levels")
             PredictionModelsTests.Done(Ui, ws)
         End Using
     End Sub
