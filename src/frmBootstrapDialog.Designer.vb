@@ -167,7 +167,6 @@ Partial Class frmBootstrapDialog
         '
         Me.btnReset.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnReset.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnReset.Location = New System.Drawing.Point(195, 179)
         Me.btnReset.Name = "btnReset"
         Me.btnReset.Size = New System.Drawing.Size(92, 23)

@@ -186,8 +186,7 @@ Public Class frmBootstrapDialog
         lsbFromVariables.Enabled = True
         btnLoadVariables.Enabled = True
 
-        ' The designer gives btnReset DialogResult Cancel, and the button sets that on the form
-        ' before this handler runs, so resetting it to None keeps a modal dialog open.
+        ' DialogResult stays None, so a modal dialog stays open after a reset.
         Me.DialogResult = Windows.Forms.DialogResult.None
     End Sub
 End Class

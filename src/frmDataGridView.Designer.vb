@@ -57,6 +57,7 @@ Partial Class frmDataGridView
         Me.flpCounters.Controls.Add(Me.lblColumnsCount)
         Me.flpCounters.Controls.Add(Me.lblCurRow)
         Me.flpCounters.Controls.Add(Me.lblCurColumn)
+        Me.flpCounters.AutoSize = True
         Me.flpCounters.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.flpCounters.Location = New System.Drawing.Point(0, 260)
         Me.flpCounters.Name = "flpCounters"

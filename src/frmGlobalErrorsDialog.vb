@@ -75,8 +75,7 @@ Public Class frmGlobalErrorsDialog
         lsbLocalErrors.Items.Clear()
         lsbFromVariables.Enabled = True
         btnLoadVariables.Enabled = True
-        ' The designer gives btnReset a DialogResult of Cancel, so without this the click would
-        ' also close the dialog.
+        ' DialogResult stays None, so the dialog stays open after a reset.
         Me.DialogResult = Windows.Forms.DialogResult.None
     End Sub
 End Class

@@ -18,7 +18,7 @@ Public Class frmLocalErrorsDialog
     ''' </summary>
     Public IndexesToBeSelectedByDefault As List(Of Integer) = New List(Of Integer)()
     ''' <summary>
-    ''' Bound to lsbVariables and copied into cbActualDependentVariable, so a list position equals
+    ''' Listed in lsbVariables and copied into cbActualDependentVariable, so a list position equals
     ''' the column index in the grid or in dtVariables. SelectedIndex and lstPredictionIndexes are
     ''' later used directly as column indexes.
     ''' </summary>
@@ -103,9 +103,11 @@ Public Class frmLocalErrorsDialog
                 For intActualColumn = 0 To frm.dgvData.ColumnCount - 1
                     Me.ColumnNames.Add(frm.dgvData.Columns(intActualColumn).HeaderText)
                 Next
-                Me.lsbVariables.DataSource = Me.ColumnNames
-                ' Binding can leave an item selected; clearing makes the defaults below the only
-                ' selection.
+                ' The names are added as items rather than bound: under Mono a bound list selects
+                ' its first item whenever its selection is emptied, which added the actual column
+                ' to the predictions.
+                Me.lsbVariables.Items.AddRange(Me.ColumnNames.ToArray)
+                ' Clearing makes the defaults below the only selection.
                 Me.lsbVariables.ClearSelected()
                 ' Anything other than a DataTable source leaves dtVariables as a new empty table.
                 If Not frm.dgvData.DataSource Is Nothing AndAlso TypeOf frm.dgvData.DataSource Is DataTable Then
@@ -119,7 +121,7 @@ Public Class frmLocalErrorsDialog
                 For intActualColumn = 0 To dtVariables.Columns.Count - 1
                     Me.ColumnNames.Add(dtVariables.Columns(intActualColumn).ColumnName)
                 Next
-                Me.lsbVariables.DataSource = Me.ColumnNames
+                Me.lsbVariables.Items.AddRange(Me.ColumnNames.ToArray)
                 Me.lsbVariables.ClearSelected()
             Else
                 ' Nothing to choose from, so the dialog closes before any list is filled.
@@ -568,20 +570,15 @@ Public Class frmLocalErrorsDialog
     End Sub
 
     Private Sub btnReset_Click(sender As Object, e As EventArgs) Handles btnReset.Click
-        ' Setting DataSource to Nothing and back forces a rebind, which drops the previous
-        ' variable selection.
-        Me.lsbVariables.DataSource = Nothing
+        Me.lsbVariables.ClearSelected()
         Me.lsbPredictions.Items.Clear()
         Me.lstPredictionIndexes.Clear()
-        Me.lsbVariables.DataSource = Me.ColumnNames
         Me.btnLoadPredictions.Enabled = True
         Me.lsbVariables.Enabled = True
         Me.cbActualDependentVariable.Text = ""
         Me.cbActualDependentVariable.SelectedIndex = -1
         Me.AcceptButton = btnLoadPredictions
-        ' btnReset carries DialogResult.Cancel from the designer, and a button sets the form's
-        ' DialogResult before its Click handler runs. Resetting it to None here keeps a modal
-        ' dialog open after Reset.
+        ' DialogResult stays None, so a modal dialog stays open after Reset.
         Me.DialogResult = Windows.Forms.DialogResult.None
     End Sub
 

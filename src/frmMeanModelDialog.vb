@@ -222,8 +222,6 @@ Public Class frmMeanModelDialog
 
         ' Unbinding and rebinding clears the list's selection.
         Me.lsbFromVariables.DataSource = Nothing
-        ' btnReset carries DialogResult.Cancel, which would close the modal dialog; resetting
-        ' DialogResult to None afterwards keeps it open.
         Me.cbActualDependentVariable.SelectedIndex = 0
         Me.lsbFromVariables.DataSource = Me.ColumnNames
         Me.btnLoadActualDependentVariable.Enabled = True

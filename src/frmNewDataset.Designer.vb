@@ -36,13 +36,13 @@ Partial Class frmNewDataset
         '
         Me.lblInfo.Location = New System.Drawing.Point(12, 9)
         Me.lblInfo.Name = "lblInfo"
-        Me.lblInfo.Size = New System.Drawing.Size(316, 40)
+        Me.lblInfo.Size = New System.Drawing.Size(316, 66)
         Me.lblInfo.TabIndex = 0
         '
         'gbDatasetNames
         '
         Me.gbDatasetNames.Controls.Add(Me.pnlNames)
-        Me.gbDatasetNames.Location = New System.Drawing.Point(12, 52)
+        Me.gbDatasetNames.Location = New System.Drawing.Point(12, 78)
         Me.gbDatasetNames.Name = "gbDatasetNames"
         Me.gbDatasetNames.Size = New System.Drawing.Size(316, 220)
         Me.gbDatasetNames.TabIndex = 1
@@ -65,7 +65,7 @@ Partial Class frmNewDataset
         '
         'btnConfirm
         '
-        Me.btnConfirm.Location = New System.Drawing.Point(142, 282)
+        Me.btnConfirm.Location = New System.Drawing.Point(142, 308)
         Me.btnConfirm.Name = "btnConfirm"
         Me.btnConfirm.Size = New System.Drawing.Size(90, 23)
         Me.btnConfirm.TabIndex = 2
@@ -75,7 +75,7 @@ Partial Class frmNewDataset
         'btnCancel
         '
         Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.btnCancel.Location = New System.Drawing.Point(238, 282)
+        Me.btnCancel.Location = New System.Drawing.Point(238, 308)
         Me.btnCancel.Name = "btnCancel"
         Me.btnCancel.Size = New System.Drawing.Size(90, 23)
         Me.btnCancel.TabIndex = 3
@@ -88,7 +88,7 @@ Partial Class frmNewDataset
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.btnCancel
-        Me.ClientSize = New System.Drawing.Size(340, 317)
+        Me.ClientSize = New System.Drawing.Size(340, 343)
         Me.Controls.Add(Me.lblInfo)
         Me.Controls.Add(Me.gbDatasetNames)
         Me.Controls.Add(Me.btnConfirm)

@@ -63,6 +63,12 @@ Partial Public Class frmPermutation
                     Next
                 End If
 
+                ' The worker's setters ask these hidden controls whether to marshal. Under Mono a
+                ' control without a handle answers False, so their handles are made here.
+                For Each ProgressControl As Control In {lblPBPermutation, pbPermutation, lblPBPermuationText, lblPBOverallText, lblPBOverall, pbOverall}
+                    Dim ProgressHandle As IntPtr = ProgressControl.Handle
+                Next
+
                 LastWindowState = Me.WindowState
 
                 lblAlpha.ForeColor = Color.Red

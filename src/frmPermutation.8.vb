@@ -6,8 +6,10 @@ Imports System.Text
 Partial Public Class frmPermutation
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtColumnRen_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles tstxtColumnRen.KeyUp
+    Private Sub txtColumnRen_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles tstxtColumnRen.KeyUp, tstxtColumnRen.KeyDown
 
+        ' Under Mono this text box, inside a context menu, raises KeyDown but no KeyUp, so both are
+        ' handled; the first Enter renames and empties the text, and a second does nothing.
         ' Only Enter commits a rename. Empty text or no chosen column (index -1) leaves everything
         ' unchanged.
         If e.KeyCode = Keys.Enter Then

@@ -87,7 +87,6 @@ Partial Class frmPredictionModelsDialog
         '
         Me.btnReset.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnReset.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnReset.Location = New System.Drawing.Point(195, 327)
         Me.btnReset.Name = "btnReset"
         Me.btnReset.Size = New System.Drawing.Size(76, 23)
@@ -190,6 +189,7 @@ Partial Class frmPredictionModelsDialog
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.btnReset
+        Me.btnReset.DialogResult = System.Windows.Forms.DialogResult.None
         Me.ClientSize = New System.Drawing.Size(468, 362)
         Me.Controls.Add(Me.pnlPredictionModelsDialog)
         Me.MaximizeBox = False

@@ -143,8 +143,8 @@ Public Class frmPredictionModelsDialog
         btnLoadVariables.Enabled = True
         lsbFromVariables.Enabled = True
         Me.AcceptButton = btnLoadVariables
-        ' btnReset carries DialogResult.Cancel and is the CancelButton, so clicking it or pressing
-        ' Esc would close the dialog; resetting to None keeps the form open after a reset.
+        ' btnReset is the CancelButton, so Esc resets as well. DialogResult stays None, which keeps
+        ' the form open after a reset.
         Me.DialogResult = DialogResult.None
     End Sub
 

@@ -102,8 +102,7 @@ Public Class frmScottKnottDialog
         lsbToVariables.Items.Clear()
         lsbFromVariables.Enabled = True
         btnLoadVariables.Enabled = True
-        ' Reset's DialogResult is Cancel in the designer, so setting None here keeps the form
-        ' open.
+        ' DialogResult stays None, so the form stays open after a reset.
         Me.DialogResult = Windows.Forms.DialogResult.None
     End Sub
 End Class

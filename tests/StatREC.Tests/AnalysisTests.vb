@@ -154,6 +154,10 @@ Public Class AnalysisTests
         Using Ui As New Ui
             Dim ws As frmPermutation = OpenWorkspace(PredictionModelsTests.Dataset())
             Ui.Dialog(Of frmBootstrapDialog)(Sub(f)
+                                                 Pick(f.lsbFromVariables, 5, f.btnLoadVariables)
+                                                 f.btnReset.PerformClick()
+                                             End Sub)
+            Ui.Dialog(Of frmBootstrapDialog)(Sub(f)
                                                  Pick(f.lsbFromVariables, 3, f.btnLoadVariables)
                                                  f.txtConfidenceLevel.Text = "0.95"
                                                  f.txtBootstrapSamples.Text = "200"
@@ -187,6 +191,11 @@ Public Class AnalysisTests
     Public Sub ScottKnottPutsTheWorseModelInItsOwnClusterAndPlots()
         Using Ui As New Ui
             Dim ws As frmPermutation = OpenWorkspace(PredictionModelsTests.Dataset())
+            Ui.Dialog(Of frmScottKnottDialog)(Sub(f)
+                                                  f.lsbFromVariables.SetSelected(3, True)
+                                                  Pick(f.lsbFromVariables, 4, f.btnLoadVariables)
+                                                  f.btnReset.PerformClick()
+                                              End Sub)
             Ui.Dialog(Of frmScottKnottDialog)(Sub(f)
                                                   For Each Index As Integer In {3, 4, 5}
                                                       f.lsbFromVariables.SetSelected(Index, True)

@@ -48,7 +48,12 @@ Public Class DatasetTests
     Public Sub NewDatasetBuildsNamedColumnsAndRefusesEmptyOrRepeatedNames()
         Using Ui As New Ui, ws As frmPermutation = OpenWorkspace()
             Dim Box = Function(f As frmNewDataset, n As Integer) f.pnlNames.Controls("txtName" & n)
-            Ui.Dialog(Of frmNewDataset)(Sub(f) f.btnConfirm.PerformClick()).Message(DialogResult.OK)
+            Dim InfoNeeds As Integer, InfoHeight As Integer
+            Ui.Dialog(Of frmNewDataset)(Sub(f)
+                                            InfoNeeds = TextRenderer.MeasureText(f.lblInfo.Text, f.lblInfo.Font, New Size(f.lblInfo.Width, 0), TextFormatFlags.WordBreak).Height
+                                            InfoHeight = f.lblInfo.Height
+                                            f.btnConfirm.PerformClick()
+                                        End Sub).Message(DialogResult.OK)
             Ui.Dialog(Of frmNewDataset)(Sub(f)
                                             f.txtName1.Text = "Effort"
                                             Box(f, 2).Text = "Pred"
@@ -69,6 +74,7 @@ Public Class DatasetTests
             Assert.Equal({"Type at least one column name.", "A column name is empty. Please type a name for every column.",
                           "This column name is used more than once: pred"}, Ui.Messages)
             Assert.Equal("Effort Pred", Dump(ws.dtVariables))
+            Assert.InRange(InfoNeeds, 1, InfoHeight)
             Assert.Equal(2, ws.dgvData.ColumnCount)
             Assert.Empty(Ui.Unexpected)
         End Using
@@ -133,29 +139,48 @@ Public Class DatasetTests
         Using ws As frmPermutation = OpenWorkspace(DataFile("data.RecC", Sample))
             Raise(ws.dgvData, "OnColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(0, -1, 5, 5, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)))
             ws.tstxtColumnRen.Text = "P1"
-            Raise(ws.tstxtColumnRen, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+            Raise(ws.tstxtColumnRen, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal("P1_1 P1", String.Join(" ", ws.dtVariables.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName)))
             Assert.Equal("P1_1", ws.dgvData.Columns(0).HeaderText)
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Run twice: the first run loads the actual column and resets before its choice, and its MER
+    ''' sheet has room for every counter; the second opens with P1, chosen by the first, and empties
+    ''' the list before choosing it again.
+    ''' </summary>
     <Fact>
-    Public Sub LocalErrorsNewSheetShowsTheErrorsAndCountsTheSelection()
+    Public Sub LocalErrorsNewSheetTwiceShowsTheErrorsAndCountsTheSelection()
         Using Ui As New Ui, ws As frmPermutation = OpenWorkspace(DataFile("data.RecC", Sample))
-            Ui.Dialog(Of frmLocalErrorsDialog)(Sub(f)
-                                                   f.lsbVariables.ClearSelected()
-                                                   f.lsbVariables.SetSelected(1, True)
-                                                   f.btnLoadPredictions.PerformClick()
-                                                   f.cbActualDependentVariable.SelectedIndex = 0
-                                                   For Each Box As CheckBox In {f.chkMRE, f.chkMER, f.chkRES, f.chkSQE, f.chkZratio, f.chkOverUnderEstimation, f.chkAppendToDatagrid, f.chkExportToFile}
-                                                       Box.Checked = False
-                                                   Next
-                                                   f.chkAE.Checked = True
-                                                   f.chkCreateNewSheet.Checked = True
-                                                   f.btnOK.PerformClick()
-                                               End Sub)
-            ws.mniLocalErrors.PerformClick()
-            Ui.WaitForAnswers()
+            For Run As Integer = 1 To 2
+                If Run = 1 Then Ui.Dialog(Of frmLocalErrorsDialog)(Sub(f)
+                                                                        f.lsbVariables.SetSelected(0, True)
+                                                                        f.btnLoadPredictions.PerformClick()
+                                                                        f.btnReset.PerformClick()
+                                                                    End Sub)
+                Ui.Dialog(Of frmLocalErrorsDialog)(Sub(f)
+                                                       f.lsbVariables.ClearSelected()
+                                                       f.lsbVariables.SetSelected(1, True)
+                                                       f.btnLoadPredictions.PerformClick()
+                                                       f.cbActualDependentVariable.SelectedIndex = 0
+                                                       For Each Box As CheckBox In {f.chkMRE, f.chkRES, f.chkSQE, f.chkZratio, f.chkOverUnderEstimation, f.chkAppendToDatagrid, f.chkExportToFile}
+                                                           Box.Checked = False
+                                                       Next
+                                                       f.chkMER.Checked = Run = 1
+                                                       f.chkAE.Checked = Run = 2
+                                                       f.chkCreateNewSheet.Checked = True
+                                                       f.btnOK.PerformClick()
+                                                   End Sub)
+                ws.mniLocalErrors.PerformClick()
+                Ui.WaitForAnswers()
+                If Run = 1 Then
+                    ' MER.P1 starts with 2 / 12, a long sum for the first counter.
+                    Dim First As frmDataGridView = Application.OpenForms.OfType(Of frmDataGridView).Single
+                    Assert.InRange(First.flpCounters.Top + First.lblCurColumn.Bottom, 0, First.ClientSize.Height)
+                    First.Close()
+                End If
+            Next
             Using Sheet As frmDataGridView = Application.OpenForms.OfType(Of frmDataGridView).Single
                 Assert.Equal("AE.P1;2;1.5;3", Dump(CType(Sheet.dgvDataGrid.DataSource, DataTable)))
                 Dim Grid As DataGridView = Sheet.dgvDataGrid

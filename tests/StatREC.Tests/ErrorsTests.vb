@@ -9,6 +9,11 @@ Public Class ErrorsTests
         Using Ui As New Ui
             Dim ws As frmPermutation = OpenWorkspace(PredictionModelsTests.Dataset())
             Ui.Dialog(Of frmMeanModelDialog)(Sub(f)
+                                                 f.lsbFromVariables.SelectedIndex = 2
+                                                 f.btnLoadActualDependentVariable.PerformClick()
+                                                 f.btnReset.PerformClick()
+                                             End Sub)
+            Ui.Dialog(Of frmMeanModelDialog)(Sub(f)
                                                  f.lsbFromVariables.SelectedIndex = 1
                                                  f.btnLoadActualDependentVariable.PerformClick()
                                                  f.chkAppendToDatagrid.Checked = True
@@ -55,7 +60,7 @@ Public Class ErrorsTests
         End Using
     End Sub
 
-    ''' <summary> The text column is refused with the dialog's message; Reset and a numeric column are accepted. </summary>
+    ''' <summary> The text column is refused with the dialog's message; Reset keeps the dialog open and a numeric column is accepted. </summary>
     <Fact>
     Public Sub GlobalErrorsPrintMeanAndMedianAndRefuseATextColumn()
         Using Ui As New Ui
@@ -67,8 +72,8 @@ Public Class ErrorsTests
                                                     f.btnOK.PerformClick()
                                                 End Sub)
             Ui.Message(DialogResult.OK)
+            Ui.Dialog(Of frmGlobalErrorsDialog)(Sub(f) f.btnReset.PerformClick())
             Ui.Dialog(Of frmGlobalErrorsDialog)(Sub(f)
-                                                    f.btnReset.PerformClick()
                                                     f.lsbFromVariables.SetSelected(0, False)
                                                     f.btnLoadVariables.PerformClick()
                                                     f.btnOK.PerformClick()

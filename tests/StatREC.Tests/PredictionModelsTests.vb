@@ -49,8 +49,13 @@ Public Class PredictionModelsTests
         ws.Close()
     End Sub
 
-    ''' <summary> Chooses the columns in the dialog and types the replicates in its TypeBox. </summary>
+    ''' <summary> Loads the first column and resets, then chooses the columns in the same dialog and types the replicates in its TypeBox. </summary>
     Private Shared Sub Choose(ByVal Ui As Ui, ByVal ParamArray Columns() As Integer)
+        Ui.Dialog(Of frmPredictionModelsDialog)(Sub(f)
+                                                     f.lsbFromVariables.SetSelected(Columns(0), True)
+                                                     f.btnLoadVariables.PerformClick()
+                                                     f.btnReset.PerformClick()
+                                                 End Sub)
         Ui.Dialog(Of frmPredictionModelsDialog)(Sub(f)
                                                      For Each c As Integer In Columns
                                                          f.lsbFromVariables.SetSelected(c, True)
@@ -76,8 +81,14 @@ Public Class PredictionModelsTests
         Type(Ui, "0", "1.5")
     End Sub
 
+    ''' <summary>
+    ''' The first comparison, of two models, is followed in the same workspace by one of three.
+    ''' Each pair is permuted from its own two data sets: (ModA, ModB) has a large p-value, the pairs
+    ''' with ModC small ones, and the last pair's permutations in R are made of ModB and ModC. The
+    ''' replicate count 5 is refused by the TypeBox, which asks again and takes 99.
+    ''' </summary>
     <Fact>
-    Public Sub TwoModelsGiveMeansKsAndPValuesAndTheirFourGraphsPlot()
+    Public Sub TwoThenThreeModelsInOneWorkspaceGiveTheirResultsAndGraphs()
         Using Ui As New Ui
             Dim ws As frmPermutation = OpenWorkspace(Dataset())
             Choose(Ui, 3, 5)
@@ -106,31 +117,18 @@ Public Class PredictionModelsTests
             Assert.True(Plots(Ui, ws.mniRecReplicates), "REC Replicates")
             Labels(Ui)
             Assert.True(Plots(Ui, ws.mniAOCRECCurve), "AOC REC Curves")
-            Done(Ui, ws)
-        End Using
-    End Sub
 
-    ''' <summary>
-    ''' Each pair is permuted from its own two data sets: (ModA, ModB) has a large p-value, the pairs
-    ''' with ModC small ones, and the last pair's permutations in R are made of ModB and ModC. The
-    ''' replicate count 5 is refused by the TypeBox, which asks again and takes 99.
-    ''' </summary>
-    <Fact>
-    Public Sub ThreeModelsGetOnePValuePerPairAfterARefusedReplicateCount()
-        Using Ui As New Ui
-            Dim ws As frmPermutation = OpenWorkspace(Dataset())
             Choose(Ui, 3, 4, 5)
             Type(Ui, "5")
             Ui.Message(DialogResult.OK)
             Type(Ui, "99")
             Ui.Message(DialogResult.OK)
             ws.mniPredictionModels.PerformClick()
-            Ui.WaitFor(Function() ws.PermutationState = 2)
             Ui.WaitForAnswers()
-            Assert.Contains("99", Ui.Messages(0))
+            Assert.Contains("99", Ui.Messages(1))
             Assert.Equal(99, ws.T_Repetition)
 
-            Dim Output As String = ws.rtbOutput.Text
+            Output = ws.rtbOutput.Text
             Dim Table As String = Output.Substring(Output.IndexOf(ws.strLanguage_Permutation(123)))
             Dim RowA As Match = Regex.Match(Table, "(?m)^ModA\s+(\S+?)\*?\s+(\S+?)\*?\s")
             Dim RowB As Match = Regex.Match(Table, "(?m)^ModB\s+(\S+?)\*?\s")
