@@ -129,9 +129,8 @@ Public Class frmLocalErrorsDialog
                 Exit Sub
             End If
 
-            ' The combo box gets its own array copy rather than ColumnNames itself. Two controls
-            ' bound to the same list in one BindingContext share a CurrencyManager, so picking the
-            ' actual column would also move the list box position.
+            ' The combo box gets its own array copy rather than ColumnNames itself. The list box
+            ' holds the names as items, so the combo's CurrencyManager is the only one on them.
             Dim ActualDependentVariableNames As String() = New String(ColumnNames.Count - 1) {}
             Me.ColumnNames.CopyTo(ActualDependentVariableNames)
             Me.cbActualDependentVariable.DataSource = ActualDependentVariableNames
