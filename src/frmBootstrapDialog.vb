@@ -27,7 +27,7 @@ Public Class frmBootstrapDialog
         'Variables
         For Col = 0 To frm.dgvData.ColumnCount - 1
             ' A column's position in ColumnNames equals its index in dgvData, and btnOK relies on
-            ' this when it selects the column by list index.
+            ' this when it selects the column by the combo's index.
             ColumnNames.Add(frm.dgvData.Columns(Col).HeaderText)
         Next
 
@@ -71,7 +71,7 @@ Public Class frmBootstrapDialog
                     frm.dgvData.ClearSelection()
 
                     'Select Column
-                    frm.dgvData.Columns(lsbFromVariables.SelectedIndex).Selected = True
+                    frm.dgvData.Columns(cbLocalErrors.SelectedIndex).Selected = True
 
                     '--- Go for the hard work -_- ---
 
@@ -133,6 +133,8 @@ Public Class frmBootstrapDialog
 
                     '===============================================================================================================================
 
+                    ' OK tells the workspace that a run finished, which unlocks its bootstrap graphs.
+                    Me.DialogResult = Windows.Forms.DialogResult.OK
                     CloseForm(Me, "", False, Nothing, Nothing, Nothing, Nothing)
 
                 Else
@@ -171,8 +173,8 @@ Public Class frmBootstrapDialog
 
     Private Sub btnLoadVariables_Click(sender As Object, e As EventArgs) Handles btnLoadVariables.Click
         If lsbFromVariables.SelectedItems.Count = 1 Then
-            ' The list is locked so its SelectedIndex, which btnOK uses for the column, stays the
-            ' same as the loaded combo entry until Reset.
+            ' The list is locked so its SelectedIndex stays the same as the loaded combo entry,
+            ' which btnOK uses for the column, until Reset.
             lsbFromVariables.Enabled = False
             btnLoadVariables.Enabled = False
             cbLocalErrors.SelectedIndex = lsbFromVariables.SelectedIndex

@@ -15,6 +15,8 @@ Public Class frmGlobalErrorsDialog
             For i = 0 To frm.dgvData.ColumnCount - 1
                 ColumnNames.Add(frm.dgvData.Columns(i).HeaderText)
             Next
+            ' OK checks the values in the table that the grid's names came from.
+            If dtVariables Is Nothing Then dtVariables = frm.dtVariables
         ElseIf dtVariables IsNot Nothing Then
             For i = 0 To dtVariables.Columns.Count - 1
                 ColumnNames.Add(dtVariables.Columns(i).ColumnName)

@@ -109,11 +109,13 @@ Public Class frmLocalErrorsDialog
                 Me.lsbVariables.Items.AddRange(Me.ColumnNames.ToArray)
                 ' Clearing makes the defaults below the only selection.
                 Me.lsbVariables.ClearSelected()
-                ' Anything other than a DataTable source leaves dtVariables as a new empty table.
+                ' Anything other than a DataTable source leaves dtVariables as a new empty table, and
+                ' the grid's own data has no table to append to.
                 If Not frm.dgvData.DataSource Is Nothing AndAlso TypeOf frm.dgvData.DataSource Is DataTable Then
                     Me.dtVariables = DirectCast(frm.dgvData.DataSource, DataTable)
                 Else
                     Me.dtVariables = New DataTable()
+                    Me.chkAppendToDatagrid.Enabled = False
                 End If
             ElseIf Not Me.dtVariables Is Nothing AndAlso dtVariables.Columns.Count > 0 AndAlso dtVariables.Rows.Count > 0 Then
                 ' No grid exists in this path to append to.
@@ -290,8 +292,8 @@ Public Class frmLocalErrorsDialog
 
                             If chkAppendToDatagrid.Checked Then
                                 ' The grid is detached while columns are added to dtVariables and
-                                ' rebound afterwards. Append is only reachable with frm set,
-                                ' because the checkbox is disabled in the dtVariables path.
+                                ' rebound afterwards. Append is only reachable with frm set and
+                                ' a bound DataTable, because the checkbox is disabled otherwise.
                                 frm.dgvData.DataSource = Nothing
                                 If chkMRE.Checked Then
                                     AppendWholeColumnsToDatatable(Of Double)(dtVariables, selectedMREcolumnNames, lstRDoubleArray_Predicted_MRE)

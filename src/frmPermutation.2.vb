@@ -200,7 +200,7 @@ Partial Public Class frmPermutation
     Private Sub FormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' When set, the form skips every prompt and the running-test check.
         If CloseWhatSoEver Then
-            Me.Close()
+            e.Cancel = False
         Else
             If isPermutating = False Then
                 ' Only Yes closes the form. No and Cancel of the three-button prompt both keep it

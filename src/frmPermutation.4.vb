@@ -77,6 +77,7 @@ Partial Public Class frmPermutation
 					If col <> 0 AndAlso DataNumber <> n_NumberOfErrors Then
 
 						MsgBox(strLanguage_Permutation(103))
+						ShowWorkSpaceText = LastShowWorkSpaceText
 						Exit Sub
 
 					End If

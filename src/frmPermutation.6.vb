@@ -381,9 +381,9 @@ Partial Public Class frmPermutation
                 .frm = Me
                 ShowDialogForm(frmDialog)
 
-                ' State 7 is set after the bootstrap dialog closes. This state is what unlocks the
-                ' distribution plot and the REC-with-bands plot.
-                PermutationState = 7
+                ' State 7 is set after the bootstrap dialog closes with a finished run. This state is
+                ' what unlocks the distribution plot and the REC-with-bands plot.
+                If .DialogResult = Windows.Forms.DialogResult.OK Then PermutationState = 7
                 ColouriseBootstrapConfidenceIntervals()
             End With
 
@@ -469,6 +469,7 @@ Partial Public Class frmPermutation
         ' library download.
         Dim s As Integer = 0
 
+Retry:
         Try
             ScottKnottActualSub()
 
@@ -481,9 +482,9 @@ Partial Public Class frmPermutation
             If s = 1 Then
                 If MsgBox(strLanguage_Permutation(132) & Chr(13) & Chr(10) & strLanguage_Permutation(133) & Chr(13) & Chr(10) & strLanguage_Permutation(134), MsgBoxStyle.YesNoCancel) = MsgBoxResult.Yes Then
                     ' After the R packages laercio and lsr are installed, the analysis runs once
-                    ' more.
+                    ' more, and a second failure is caught here too.
                     DownloadRLibraries({"laercio", "lsr"})
-                    ScottKnottActualSub()
+                    GoTo Retry
                 End If
             End If
         End Try

@@ -98,8 +98,8 @@ Partial Public Class frmPermutation
                                     SpaceAString(ScottKnottVariablesNames(i), i_MaxSize, "Right"))
             Next
 
-            ' The verdict compares with a fixed 0.05, not with d_AlphaLevel from the dialog.
-            If columnList(4) < 0.05 Then
+            ' The verdict compares with the significance level of the dialog's confidence level.
+            If columnList(4) < 1 - d_AlphaLevel Then
                 stbScottKnot.AppendLine(strLanguage_Permutation(144))
             Else
                 stbScottKnot.AppendLine(strLanguage_Permutation(145))
@@ -282,8 +282,9 @@ Partial Public Class frmPermutation
                                         SpaceAString(strVariateCategoryNames(i).ToString, i_MaxSize, "Right"))
                 Next
 
-                ' The verdict again uses a fixed 0.05, here applied to the third returned value.
-                If columnList(2) < 0.05 Then
+                ' The verdict again uses the dialog's significance level, here applied to the third
+                ' returned value.
+                If columnList(2) < 1 - d_AlphaLevel Then
                     stbFactorsAffectingCost.AppendLine(strLanguage_Permutation(154))
                 Else
                     stbFactorsAffectingCost.AppendLine(strLanguage_Permutation(155))

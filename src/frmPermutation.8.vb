@@ -493,6 +493,7 @@ Partial Public Class frmPermutation
             rtf.SelectedRtf = rtbWorkspace.Rtf
 
             rtf.SaveFile(sfdExport.FileName)
+            rtf.Dispose() : rtfFormating.Dispose()
             MsgBox(strLanguage_Permutation(80) & RemMniHotLetter(mniExportEverything) & strLanguage_Permutation(81) & sfdExport.FileName)
         End If
     End Sub

@@ -257,7 +257,7 @@ Partial Class frmPermutation
         'mniExit
         '
         Me.mniExit.Name = "mniExit"
-        Me.mniExit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.X), System.Windows.Forms.Keys)
+        Me.mniExit.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
         Me.mniExit.Size = New System.Drawing.Size(194, 22)
         Me.mniExit.Text = "E&xit"
         '
@@ -357,7 +357,7 @@ Partial Class frmPermutation
         'mniScottKnot
         '
         Me.mniScottKnot.Name = "mniScottKnot"
-        Me.mniScottKnot.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.mniScottKnot.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
         Me.mniScottKnot.Size = New System.Drawing.Size(429, 22)
         Me.mniScottKnot.Text = "Scott-Knott Algorithm for Multiple Comparisons"
         '

@@ -133,12 +133,17 @@ Public Class frmPredictionModelsDialog
     End Sub
 
     Private Sub btnReset_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnReset.Click
-        ' Unbinding first forces the list to rebind to the same ColumnNames.
+        ' Unbinding first forces the list to rebind to the same ColumnNames. Under Mono a bound
+        ' list selects its first item when its selection is emptied at another position, so the
+        ' selection is cleared before unbinding too.
+        lsbFromVariables.ClearSelected()
         lsbFromVariables.DataSource = Nothing
         lsbToVariables.Items.Clear()
         lstToVariablesIndexes.Clear()
 
         lsbFromVariables.DataSource = ColumnNames
+        ' As in Load, rebinding can leave an item selected, so the selection is cleared.
+        lsbFromVariables.ClearSelected()
 
         btnLoadVariables.Enabled = True
         lsbFromVariables.Enabled = True

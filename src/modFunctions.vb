@@ -224,9 +224,9 @@ Module modFunctions
 
     ''' <summary>
     ''' Finds R.dll for the running architecture and registers it under HKLM\Software\R-core only
-    ''' when it had to search. It then adds its folder to PATH and starts the engine; once Rdo is
-    ''' set, later calls skip all of this. It returns False if the user cancels the folder prompt or
-    ''' anything throws.
+    ''' when it had to search (a failed registry write is passed over). It then adds its folder to
+    ''' PATH and starts the engine; once Rdo is set, later calls skip all of this. It returns False
+    ''' if the user cancels the folder prompt or anything else throws.
     ''' </summary>
     Public Function RDotNet_Initialization() As Boolean
         Try
@@ -254,7 +254,7 @@ Module modFunctions
 
 
                 If My.Settings.RDirectory <> String.Empty AndAlso IO.Directory.Exists(doProperPathName(doResolveWildNames(My.Settings.RDirectory, False))) AndAlso
-                    doProperPathName(doResolveWildNames(strRHome, False)).ToLower = doProperPathName(doResolveWildNames(My.Settings.RDirectory, False)) Then
+                    doProperPathName(doResolveWildNames(strRHome & "\bin\" & strArchitecture, False)).ToLower = doProperPathName(doResolveWildNames(My.Settings.RDirectory, False)).ToLower Then
                     strRHome = My.Settings.RDirectory
                 Else
                     If strRHome <> "" AndAlso IO.File.Exists(doProperFileName(doResolveWildNames(strRHome & "\bin\" & strArchitecture & "\R.dll", False))) Then
@@ -321,14 +321,14 @@ Module modFunctions
                                     My.Settings.RDirectory = strRHome
                                     My.Settings.Save()
                                 ElseIf IO.File.Exists(strRTmpHome & "\" & strArchitecture & "\R.dll") Then
-                                    RInstPath = Directory.GetParent(strRTmpHome).Name
+                                    RInstPath = Directory.GetParent(strRTmpHome).FullName
                                     currRVersion = GetFolderNameAlone(RInstPath).Replace("R", "").Replace("r", "").Replace("-", "")
                                     strRTmpHome = strRTmpHome & "\" & strArchitecture
                                     strRHome = strRTmpHome
                                     My.Settings.RDirectory = strRHome
                                     My.Settings.Save()
                                 ElseIf IO.File.Exists(strRTmpHome & "\R.dll") Then
-                                    RInstPath = Directory.GetParent(strRTmpHome).Parent.Name
+                                    RInstPath = Directory.GetParent(strRTmpHome).Parent.FullName
                                     currRVersion = GetFolderNameAlone(RInstPath).Replace("R", "").Replace("r", "").Replace("-", "")
                                     strRHome = strRTmpHome
                                     My.Settings.RDirectory = strRHome
@@ -341,32 +341,38 @@ Module modFunctions
                         'Set to the registry
                         Try : Registry.LocalMachine.DeleteSubKeyTree("Software\R-core") : Catch ex As Exception : End Try
 
-                        Registry.LocalMachine.CreateSubKey("Software\R-core")
-                        Registry.LocalMachine.CreateSubKey("Software\R-core\R")
-                        ' The same version and path are written under both R and R64, whatever the
-                        ' running architecture.
-                        Registry.LocalMachine.OpenSubKey("Software\R-core\R", True).SetValue("Current Version", currRVersion, RegistryValueKind.String)
-                        Registry.LocalMachine.OpenSubKey("Software\R-core\R", True).SetValue("InstallPath", RInstPath, RegistryValueKind.String)
+                        ' Without the rights to write the machine hive, R still starts from the
+                        ' folder found above.
+                        Try
+                            Registry.LocalMachine.CreateSubKey("Software\R-core")
+                            Registry.LocalMachine.CreateSubKey("Software\R-core\R")
+                            ' The same version and path are written under both R and R64, whatever the
+                            ' running architecture.
+                            Registry.LocalMachine.OpenSubKey("Software\R-core\R", True).SetValue("Current Version", currRVersion, RegistryValueKind.String)
+                            Registry.LocalMachine.OpenSubKey("Software\R-core\R", True).SetValue("InstallPath", RInstPath, RegistryValueKind.String)
 
-                        Registry.LocalMachine.CreateSubKey("Software\R-core\R\" & currRVersion)
-                        Registry.LocalMachine.OpenSubKey("Software\R-core\R\" & currRVersion, True).SetValue("InstallPath", RInstPath, RegistryValueKind.String)
+                            Registry.LocalMachine.CreateSubKey("Software\R-core\R\" & currRVersion)
+                            Registry.LocalMachine.OpenSubKey("Software\R-core\R\" & currRVersion, True).SetValue("InstallPath", RInstPath, RegistryValueKind.String)
 
-                        Registry.LocalMachine.CreateSubKey("Software\R-core\R64")
-                        Registry.LocalMachine.OpenSubKey("Software\R-core\R64", True).SetValue("Current Version", currRVersion, RegistryValueKind.String)
-                        Registry.LocalMachine.OpenSubKey("Software\R-core\R64", True).SetValue("InstallPath", RInstPath, RegistryValueKind.String)
+                            Registry.LocalMachine.CreateSubKey("Software\R-core\R64")
+                            Registry.LocalMachine.OpenSubKey("Software\R-core\R64", True).SetValue("Current Version", currRVersion, RegistryValueKind.String)
+                            Registry.LocalMachine.OpenSubKey("Software\R-core\R64", True).SetValue("InstallPath", RInstPath, RegistryValueKind.String)
 
-                        Registry.LocalMachine.CreateSubKey("Software\R-core\R64\" & currRVersion)
-                        Registry.LocalMachine.OpenSubKey("Software\R-core\R64\" & currRVersion, True).SetValue("InstallPath", RInstPath, RegistryValueKind.String)
+                            Registry.LocalMachine.CreateSubKey("Software\R-core\R64\" & currRVersion)
+                            Registry.LocalMachine.OpenSubKey("Software\R-core\R64\" & currRVersion, True).SetValue("InstallPath", RInstPath, RegistryValueKind.String)
+                        Catch ex As Exception
+                        End Try
                     End If
                 End If
 
                 'Set the environment variable
                 Environment.SetEnvironmentVariable("PATH", strPATH & IO.Path.PathSeparator & strRHome)
 
-                ' Rdo is assigned before Initialize runs. If Initialize throws, Rdo is no longer
-                ' Nothing, so the next call skips this whole block and returns True.
-                Rdo = RDotNet.REngine.CreateInstance("RDotNet")
-                Rdo.Initialize()
+                ' Rdo is assigned only once Initialize has run, so a failed start is tried again on
+                ' the next call.
+                Dim Engine As RDotNet.REngine = RDotNet.REngine.CreateInstance("RDotNet")
+                Engine.Initialize()
+                Rdo = Engine
             End If
 
             My.Settings.Save()
@@ -617,8 +623,9 @@ Module modFunctions
                     ReadFile(strFunctions & .mniRecCurve.Name & "\[Graph] Footer Begining.txt", strARGraph(3), "ReadToEnd", 2)
                     'Correct the Legend format and appearance
                     For i As Int32 = 0 To .DatasetLength - 1
-                        ' Legend entries follow DatasetNames order, each written as an R string.
-                        strARGraph(3) &= """" & frm.DatasetNames(i) & """, "
+                        ' Legend entries follow DatasetNames order, each written as an R string with its
+                        ' backslashes and quotes escaped.
+                        strARGraph(3) &= """" & frm.DatasetNames(i).Replace("\", "\\").Replace("""", "\""") & """, "
                     Next
 
                     strARGraph(3) = strARGraph(3).Substring(0, strARGraph(3).Length - 2)
@@ -675,7 +682,7 @@ Module modFunctions
                     If TypeBox(.strLanguage_Permutation(97), xlimBegin, xlimEnd, False, RemMniHotLetter(.mniPredictionModels), -1, -1, 0, 0, True) Then
                         RSource(strFunctions & "[Graph] Rec Replicates.txt", 2, _
                                 {"{YLab}", strYLab, "{xLimBegin}", xlimBegin.ToString, "{xLimEnd}", xlimEnd.ToString, _
-                                 "{Name1}", .DatasetNames(0), "{Name2}", .DatasetNames(1)}, True)
+                                 "{Name1}", .DatasetNames(0).Replace("\", "\\").Replace("""", "\"""), "{Name2}", .DatasetNames(1).Replace("\", "\\").Replace("""", "\""")}, True)
                     End If
                 End If
 
@@ -708,7 +715,7 @@ Module modFunctions
                         'Set1, Set2, ... and "name1", "name2", ... in DatasetNames order
                         For i As Int32 = 0 To .DatasetLength - 1
                             strSets &= "Set" & (i + 1) & ", "
-                            strNames &= """" & .DatasetNames(i) & """, "
+                            strNames &= """" & .DatasetNames(i).Replace("\", "\\").Replace("""", "\""") & """, "
                         Next
 
                         RSource(strFunctions & "[Graph] AOC Rec Curve.txt", 2, _
@@ -915,7 +922,7 @@ Module modFunctions
         Rdo.SetSymbol("ErrorArray", rErrorArray)
 
         'Assign other variables
-        Rdo.Evaluate("ConfidenceLevel <- " & ConfidenceLevel.ToString)
+        Rdo.Evaluate("ConfidenceLevel <- " & ConfidenceLevel.ToString(Globalization.CultureInfo.InvariantCulture))
         Rdo.Evaluate("BootstrapSamplesNum <- " & BootstraSamplesNum.ToString)
 
         RSource({strFunctions & "Estimation of Bootstrap CI\[Function] Bootstrap CI function.R", _
@@ -1080,7 +1087,7 @@ Module modFunctions
         ArArDoubleToMatrix(ArArErrors, "tmpErrors", lstcolName)
 
         Rdo.Evaluate("intBoolTransformation = " & intBoolTransformation)
-        Rdo.Evaluate("ConfidenceLevel = " & dblConfidenceLevel)
+        Rdo.Evaluate("ConfidenceLevel = " & dblConfidenceLevel.ToString(Globalization.CultureInfo.InvariantCulture))
         ' The column names set on tmpErrors carry over to the data frame.
         Rdo.Evaluate("ArArErrors = as.data.frame(tmpErrors)")
         Rdo.SetSymbol("ArErrorsNames", Rdo.CreateCharacterVector(lstcolName.ToArray))
@@ -1118,7 +1125,7 @@ Module modFunctions
         Rdo.SetSymbol("ArFactor", Rdo.CreateNumericVector(ArFactor))
 
         Rdo.Evaluate("intBoolTransformation = " & intBoolTransformation)
-        Rdo.Evaluate("ConfidenceLevel = " & (ConfidenceLevel))
+        Rdo.Evaluate("ConfidenceLevel = " & (ConfidenceLevel).ToString(Globalization.CultureInfo.InvariantCulture))
 
         'Source files
         RSource({strFunctions & "Factor affecting cost with Scott Knott Algorithm\[Function] Blom Transformation.r", _
@@ -1150,7 +1157,7 @@ Module modFunctions
 
         'Prepare variables
         Rdo.SetSymbol("ArActualEffort", Rdo.CreateNumericVector(ArActualEffort))
-        Rdo.Evaluate("dblQuantileProb = " & dblQuantileProb)
+        Rdo.Evaluate("dblQuantileProb = " & dblQuantileProb.ToString(Globalization.CultureInfo.InvariantCulture))
         Rdo.SetSymbol("ArErrors1", Rdo.CreateNumericVector(ArErrors1))
         Rdo.SetSymbol("ArErrors2", Rdo.CreateNumericVector(ArErrors2))
         Rdo.Evaluate("intB = " & intB)
@@ -1180,7 +1187,7 @@ Module modFunctions
 
         'Prepare variables
         Rdo.SetSymbol("ArActualEffort", Rdo.CreateNumericVector(ArActualEffort))
-        Rdo.Evaluate("dblQuantileProb = " & dblQuantileProb)
+        Rdo.Evaluate("dblQuantileProb = " & dblQuantileProb.ToString(Globalization.CultureInfo.InvariantCulture))
         Rdo.SetSymbol("ArErrors1", Rdo.CreateNumericVector(ArErrors1))
         Rdo.SetSymbol("ArErrors2", Rdo.CreateNumericVector(ArErrors2))
         Rdo.Evaluate("intB = " & intB)

@@ -122,25 +122,29 @@ Public Class AnalysisTests
             Assert.True(ws.mniPartialComparison.DropDown.Visible)
             ws.mniActionsMenu.HideDropDown()
             For Each Item As ToolStripMenuItem In {ws.mniPartialComparisonForSmallProjects, ws.mniPartialComparisonForHighProjects}
-                Ui.Dialog(Of frmPartialComparisonDialog)(Sub(f)
-                                                             Pick(f.lsbVariables, 1, f.btnLoadIndicatorVariable)
-                                                             Pick(f.lsbVariables, 3, f.btnLoadLocalErrors1)
-                                                             Pick(f.lsbVariables, 5, f.btnLoadLocalErrors2)
-                                                             f.txtPercentileValue.Text = "0.5"
-                                                             f.txtReplicates.Text = "99"
-                                                             f.btnOK.PerformClick()
-                                                         End Sub)
-                Run(Ui, Item)
-
                 Dim Small As Boolean = Item Is ws.mniPartialComparisonForSmallProjects
-                Assert.Equal(If(Small, 5, 6), ws.PermutationState)
-                Assert.Equal(10.0, Value(ws, If(Small, 161, 166)))
-                ' ModA is 0.05 i and ModC 2 ModA + 2: means of projects 1-10 or 11-20.
-                Assert.Matches(If(Small, "Mean\s+0[.,]275\s+2[.,]55", "Mean\s+0[.,]775\s+3[.,]55"), ws.rtbOutput.Text)
-                Assert.Equal(1.0, Value(ws, 162))
-                Assert.InRange(Value(ws, 163), 0.0, 0.05)
-                Assert.InRange(Value(ws, 164), 0.0, 0.05)
-                Assert.InRange(Value(ws, 165), 0.0, 0.05)
+                ' The large projects are compared under a comma culture, where the quantile is 0,5.
+                Dim Compare As Action = Sub()
+                                            Ui.Dialog(Of frmPartialComparisonDialog)(Sub(f)
+                                                                                         Pick(f.lsbVariables, 1, f.btnLoadIndicatorVariable)
+                                                                                         Pick(f.lsbVariables, 3, f.btnLoadLocalErrors1)
+                                                                                         Pick(f.lsbVariables, 5, f.btnLoadLocalErrors2)
+                                                                                         f.txtPercentileValue.Text = If(Small, "0.5", "0,5")
+                                                                                         f.txtReplicates.Text = "99"
+                                                                                         f.btnOK.PerformClick()
+                                                                                     End Sub)
+                                            Run(Ui, Item)
+
+                                            Assert.Equal(If(Small, 5, 6), ws.PermutationState)
+                                            Assert.Equal(10.0, Value(ws, If(Small, 161, 166)))
+                                            ' ModA is 0.05 i and ModC 2 ModA + 2: means of projects 1-10 or 11-20.
+                                            Assert.Matches(If(Small, "Mean\s+0[.,]275\s+2[.,]55", "Mean\s+0[.,]775\s+3[.,]55"), ws.rtbOutput.Text)
+                                            Assert.Equal(1.0, Value(ws, 162))
+                                            Assert.InRange(Value(ws, 163), 0.0, 0.05)
+                                            Assert.InRange(Value(ws, 164), 0.0, 0.05)
+                                            Assert.InRange(Value(ws, 165), 0.0, 0.05)
+                                        End Sub
+                If Small Then Compare() Else InCommaCulture(Compare)
 
                 Assert.True(PredictionModelsTests.Plots(Ui, ws.mniPartialComparisonPermutationDistribution), "Permutation Distribution")
                 Assert.True(PlotsWithLimit(Ui, ws.mniPartialComparisonPartialRECCurves, "4"), "Partial REC Curves")
@@ -149,16 +153,24 @@ Public Class AnalysisTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A cancelled dialog unlocks no graph. ModA is then chosen in the combo box after ModC was
+    ''' loaded and reset, and at the end loaded again under a comma culture.
+    ''' </summary>
     <Fact>
     Public Sub BootstrapIntervalContainsTheSampleMeanAndPlots()
         Using Ui As New Ui
             Dim ws As frmPermutation = OpenWorkspace(PredictionModelsTests.Dataset())
+            Ui.Dialog(Of frmBootstrapDialog)(Sub(f) f.btnCancel.PerformClick())
+            Run(Ui, ws.mniBootstrapConfidenceIntervals)
+            Assert.NotEqual(7, ws.PermutationState)
+
             Ui.Dialog(Of frmBootstrapDialog)(Sub(f)
                                                  Pick(f.lsbFromVariables, 5, f.btnLoadVariables)
                                                  f.btnReset.PerformClick()
                                              End Sub)
             Ui.Dialog(Of frmBootstrapDialog)(Sub(f)
-                                                 Pick(f.lsbFromVariables, 3, f.btnLoadVariables)
+                                                 f.cbLocalErrors.SelectedIndex = 3
                                                  f.txtConfidenceLevel.Text = "0.95"
                                                  f.txtBootstrapSamples.Text = "200"
                                                  f.btnOK.PerformClick()
@@ -174,6 +186,18 @@ Public Class AnalysisTests
             PredictionModelsTests.Type(Ui, "MRE")
             PredictionModelsTests.Type(Ui, "0", "1")
             Assert.True(PredictionModelsTests.Plots(Ui, ws.mniRECBootstrapConfidenceIntervals), "REC with Confidence Intervals")
+
+            InCommaCulture(Sub()
+                               Ui.Dialog(Of frmBootstrapDialog)(Sub(f)
+                                                                    Pick(f.lsbFromVariables, 3, f.btnLoadVariables)
+                                                                    f.txtConfidenceLevel.Text = "0,95"
+                                                                    f.txtBootstrapSamples.Text = "200"
+                                                                    f.btnOK.PerformClick()
+                                                                End Sub)
+                               Run(Ui, ws.mniBootstrapConfidenceIntervals)
+                               Assert.Equal(0.525, Value(ws, 24), 9)
+                               Assert.InRange(0.525, Value(ws, 33), Value(ws, 34))
+                           End Sub)
             PredictionModelsTests.Done(Ui, ws)
         End Using
     End Sub
@@ -186,6 +210,19 @@ Public Class AnalysisTests
         Return ""
     End Function
 
+    ''' <summary> Answers the next Scott-Knott dialog with ModA, ModB and ModC at this confidence level. </summary>
+    Private Shared Sub ChooseThreeModels(ByVal Ui As Ui, ByVal Level As String)
+        Ui.Dialog(Of frmScottKnottDialog)(Sub(f)
+                                              For Each Index As Integer In {3, 4, 5}
+                                                  f.lsbFromVariables.SetSelected(Index, True)
+                                              Next
+                                              f.btnLoadVariables.PerformClick()
+                                              f.txtConfidenceLevel.Text = Level
+                                              f.cbBlomTransformation.SelectedIndex = 1
+                                              f.btnOK.PerformClick()
+                                          End Sub)
+    End Sub
+
     ''' <summary> ModA and ModB have the same errors, ModC is clearly worse: two clusters. </summary>
     <Fact>
     Public Sub ScottKnottPutsTheWorseModelInItsOwnClusterAndPlots()
@@ -196,15 +233,7 @@ Public Class AnalysisTests
                                                   Pick(f.lsbFromVariables, 4, f.btnLoadVariables)
                                                   f.btnReset.PerformClick()
                                               End Sub)
-            Ui.Dialog(Of frmScottKnottDialog)(Sub(f)
-                                                  For Each Index As Integer In {3, 4, 5}
-                                                      f.lsbFromVariables.SetSelected(Index, True)
-                                                  Next
-                                                  f.btnLoadVariables.PerformClick()
-                                                  f.txtConfidenceLevel.Text = "0.95"
-                                                  f.cbBlomTransformation.SelectedIndex = 1
-                                                  f.btnOK.PerformClick()
-                                              End Sub)
+            ChooseThreeModels(Ui, "0.95")
             Run(Ui, ws.mniScottKnot)
 
             Assert.Equal(8, ws.PermutationState)
@@ -216,6 +245,16 @@ Public Class AnalysisTests
 
             Assert.True(PlotsWithLimit(Ui, ws.mniScottKnottClustersRECCurves, "4"), "Clusters")
             Assert.True(PlotsWithLimit(Ui, ws.mniScottKnottPredictionModelsRECCurves, "0"), "Prediction Models")
+
+            ' Under a comma culture at confidence level 0.2, the normality p-value (0.78) is below
+            ' the significance level 0.8.
+            InCommaCulture(Sub()
+                               ChooseThreeModels(Ui, "0,2")
+                               Run(Ui, ws.mniScottKnot)
+                           End Sub)
+            Assert.Equal(8, ws.PermutationState)
+            Assert.InRange(Rdo.Evaluate("pValueShapiro").AsNumeric.First, 0.05, 0.8)
+            Assert.Contains(ws.strLanguage_Permutation(144), ws.rtbOutput.Text)
             PredictionModelsTests.Done(Ui, ws)
         End Using
     End Sub
@@ -243,11 +282,27 @@ Public Class AnalysisTests
 
             Assert.True(PlotsWithLimit(Ui, ws.mniSKFactorsAffectingCostClustersGraph, "4"), "Clusters")
             Assert.True(PlotsWithLimit(Ui, ws.mniSKFactorsAffectingCostMultipleFactorLevelsGraph, "0"), "Factor levels")
+
+            ' Under a comma culture at confidence level 0.5, the normality p-value (0.33) is below
+            ' the significance level 0.5.
+            InCommaCulture(Sub()
+                               Ui.Dialog(Of frmSKFactorAffectingCostDialog)(Sub(f)
+                                                                                Pick(f.lsbVariables, 9, f.btnLoadLocalErrors)
+                                                                                Pick(f.lsbVariables, 7, f.btnLoadPredictions)
+                                                                                f.txtConfidenceLevel.Text = "0,5"
+                                                                                f.cbBlomTransformation.SelectedIndex = 1
+                                                                                f.btnOK.PerformClick()
+                                                                            End Sub)
+                               Run(Ui, ws.mniSKFactorsAffectingCost)
+                           End Sub)
+            Assert.Equal(9, ws.PermutationState)
+            Assert.InRange(Rdo.Evaluate("pValueShapiro").AsNumeric.First, 0.05, 0.5)
+            Assert.Contains(ws.strLanguage_Permutation(154), ws.rtbOutput.Text)
             PredictionModelsTests.Done(Ui, ws)
         End Using
     End Sub
 
-    ''' <summary> R failing inside a job writes a crash file and shows frmCrashLog; the workspace stays usable. </summary>
+    ''' <summary> R failing inside a job writes a crash file (and shows frmCrashLog); the workspace stays usable. </summary>
     <Fact>
     Public Sub AFailureInsideAJobWritesACrashFileAndShowsTheCrashLog()
         Using Ui As New Ui
@@ -272,6 +327,19 @@ Public Class AnalysisTests
             End Try
             Assert.Contains("on purpose", Info)
             Assert.Equal(Crashes + 1, PredictionModelsTests.CrashCount())
+            Assert.True(ws.mnuPermutation.Enabled)
+
+            ' Scott-Knott failing again after the offer to install its libraries is caught too.
+            ChooseThreeModels(Ui, "0.95")
+            Ui.Message(DialogResult.Yes)
+            ChooseThreeModels(Ui, "0.95")
+            Rdo.Evaluate("aov <- function(...) stop('R failed on purpose')")
+            Try
+                Run(Ui, ws.mniScottKnot)
+            Finally
+                Rdo.Evaluate("rm(aov)")
+            End Try
+            Assert.Equal(Crashes + 3, PredictionModelsTests.CrashCount())
             Assert.True(ws.mnuPermutation.Enabled)
             PredictionModelsTests.Done(Ui, ws)
         End Using

@@ -4,7 +4,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Answers Mono's windows of the common dialogs (a form of an internal type whose field "owner" is
-''' the OpenFileDialog, SaveFileDialog or ColorDialog that showed it).
+''' the OpenFileDialog, SaveFileDialog, FolderBrowserDialog or ColorDialog that showed it).
 ''' </summary>
 Friend Module CommonDialogAnswers
     Private Function Owner(ByVal f As Form) As CommonDialog
@@ -20,6 +20,12 @@ Friend Module CommonDialogAnswers
         Dim Dialog As CommonDialog = Owner(f)
         Field(Of ComboBox)(Dialog, "fileNameComboBox").Text = FilePath
         Field(Of Button)(Dialog, "openSaveButton").PerformClick()
+    End Sub
+
+    ''' <summary> Picks FolderPath in the folder dialog and presses OK. </summary>
+    Public Sub ChooseFolder(ByVal f As Form, ByVal FolderPath As String)
+        CType(Owner(f), FolderBrowserDialog).SelectedPath = FolderPath
+        f.DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary> Picks Colour in the colour dialog and presses OK. </summary>
@@ -142,6 +148,20 @@ Public Class DatasetTests
             Raise(ws.tstxtColumnRen, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal("P1_1 P1", String.Join(" ", ws.dtVariables.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName)))
             Assert.Equal("P1_1", ws.dgvData.Columns(0).HeaderText)
+        End Using
+    End Sub
+
+    ''' <summary> Ctrl+X in a cell being edited (a cell edits on entering it) is the cell's: it does not close the workspace. </summary>
+    <Fact>
+    Public Sub CtrlXInAnEditedCellLeavesTheWorkspaceOpen()
+        Using ws As frmPermutation = OpenWorkspace(DataFile("data.RecC", Sample))
+            ws.dgvData.CurrentCell = ws.dgvData(1, 0)
+            Assert.True(ws.dgvData.IsCurrentCellInEditMode)
+            Dim Editor As Control = ws.dgvData.EditingControl
+            Dim Key As Message = Message.Create(Editor.Handle, &H100, New IntPtr(Keys.X), IntPtr.Zero)
+            GetType(Control).GetMethod("ProcessCmdKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Editor, {Key, Keys.Control Or Keys.X})
+            Assert.False(ws.IsDisposed)
+            Assert.True(ws.Visible)
         End Using
     End Sub
 

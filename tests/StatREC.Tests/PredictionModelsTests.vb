@@ -49,10 +49,10 @@ Public Class PredictionModelsTests
         ws.Close()
     End Sub
 
-    ''' <summary> Loads the first column and resets, then chooses the columns in the same dialog and types the replicates in its TypeBox. </summary>
+    ''' <summary> Loads PredA, chosen in no comparison, and resets, then chooses the columns in the same dialog and types the replicates in its TypeBox. </summary>
     Private Shared Sub Choose(ByVal Ui As Ui, ByVal ParamArray Columns() As Integer)
         Ui.Dialog(Of frmPredictionModelsDialog)(Sub(f)
-                                                     f.lsbFromVariables.SetSelected(Columns(0), True)
+                                                     f.lsbFromVariables.SetSelected(2, True)
                                                      f.btnLoadVariables.PerformClick()
                                                      f.btnReset.PerformClick()
                                                  End Sub)

@@ -17,6 +17,17 @@ Public Module Program
         Return FilePath
     End Function
 
+    ''' <summary> Runs Job with the culture of a system whose decimal separator is a comma. </summary>
+    Public Sub InCommaCulture(ByVal Job As Action)
+        Dim Saved As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Job()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Saved
+        End Try
+    End Sub
+
     ''' <summary> Opens a workspace as the main window does, with these command-line data files. </summary>
     Public Function OpenWorkspace(ByVal ParamArray Files() As String) As frmPermutation
         Start()

@@ -40,6 +40,35 @@ Public Class WindowTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' With no R where the program looks, the user is asked for R's folder and picks its bin folder;
+    ''' the next start finds R from there without asking again.
+    ''' </summary>
+    <Fact>
+    Public Sub RFolderPickedByHandIsFoundAgainAtTheNextStart()
+        Start()
+        Dim Engine As RDotNet.REngine = Rdo, Programs As String = Environment.GetEnvironmentVariable("ProgramFiles")
+        Try
+            Environment.SetEnvironmentVariable("ProgramFiles", Path.GetDirectoryName(DataFile("none.txt")))
+            Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree("Software\R-core", False)
+            Using Ui As New Ui
+                Ui.Message(DialogResult.OK).Dialog(Of Form)(Sub(f) ChooseFolder(f, Path.Combine(Programs, "R", "R-4.2.2", "bin")))
+                Rdo = Nothing
+                Assert.True(RDotNet_Initialization())
+                Rdo = Nothing
+                Assert.True(RDotNet_Initialization())
+                Assert.Equal(2.0, Rdo.Evaluate("1 + 1").AsNumeric.First)
+                Assert.Single(Ui.Messages)
+                Assert.Empty(Ui.Unexpected)
+            End Using
+        Finally
+            Rdo = Engine
+            Environment.SetEnvironmentVariable("ProgramFiles", Programs)
+            StatREC.My.MySettings.Default.RDirectory = ""
+            StatREC.My.MySettings.Default.Save()
+        End Try
+    End Sub
+
     ''' <summary> Runs Job with the settings file and globals restored afterwards, since all tests share them. </summary>
     Private Shared Sub WithSettingsRestored(ByVal Job As Action)
         Start()
