@@ -222,6 +222,11 @@ Module modFunctions
         Return ArArErrors
     End Function
 
+    ''' <summary> Text with its backslashes and quotes escaped, to stand between quotes in R code. </summary>
+    Private Function EscapeForRString(ByVal Text As String) As String
+        Return Text.Replace("\", "\\").Replace("""", "\""")
+    End Function
+
     ''' <summary>
     ''' Finds R.dll for the running architecture and registers it under HKLM\Software\R-core only
     ''' when it had to search (a failed registry write is passed over). It then adds its folder to
@@ -625,7 +630,7 @@ Module modFunctions
                     For i As Int32 = 0 To .DatasetLength - 1
                         ' Legend entries follow DatasetNames order, each written as an R string with its
                         ' backslashes and quotes escaped.
-                        strARGraph(3) &= """" & frm.DatasetNames(i).Replace("\", "\\").Replace("""", "\""") & """, "
+                        strARGraph(3) &= """" & EscapeForRString(frm.DatasetNames(i)) & """, "
                     Next
 
                     strARGraph(3) = strARGraph(3).Substring(0, strARGraph(3).Length - 2)
@@ -682,7 +687,7 @@ Module modFunctions
                     If TypeBox(.strLanguage_Permutation(97), xlimBegin, xlimEnd, False, RemMniHotLetter(.mniPredictionModels), -1, -1, 0, 0, True) Then
                         RSource(strFunctions & "[Graph] Rec Replicates.txt", 2, _
                                 {"{YLab}", strYLab, "{xLimBegin}", xlimBegin.ToString, "{xLimEnd}", xlimEnd.ToString, _
-                                 "{Name1}", .DatasetNames(0).Replace("\", "\\").Replace("""", "\"""), "{Name2}", .DatasetNames(1).Replace("\", "\\").Replace("""", "\""")}, True)
+                                 "{Name1}", EscapeForRString(.DatasetNames(0)), "{Name2}", EscapeForRString(.DatasetNames(1))}, True)
                     End If
                 End If
 
@@ -715,7 +720,7 @@ Module modFunctions
                         'Set1, Set2, ... and "name1", "name2", ... in DatasetNames order
                         For i As Int32 = 0 To .DatasetLength - 1
                             strSets &= "Set" & (i + 1) & ", "
-                            strNames &= """" & .DatasetNames(i).Replace("\", "\\").Replace("""", "\""") & """, "
+                            strNames &= """" & EscapeForRString(.DatasetNames(i)) & """, "
                         Next
 
                         RSource(strFunctions & "[Graph] AOC Rec Curve.txt", 2, _
