@@ -1,6 +1,6 @@
 ''' <summary> Tells the user that a crash report was written, and can send it by e-mail. </summary>
 Public Class frmCrashLog
-    Public strLanguage_Crush() As String
+    Public strLanguage_CrashLog() As String
     Private CrashFile, Report, ErrorMessage As String
 
     Public Sub New(ByVal CrashFile As String, ByVal Report As String, ByVal ErrorMessage As String)
@@ -11,7 +11,7 @@ Public Class frmCrashLog
     End Sub
 
     Private Sub frmCrashLog_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Crush_Language(Me)
+        CrashLog_Language(Me)
         frmSkin(Me, True, Nothing)
         lblInfo.Text &= vbCrLf & vbCrLf & ErrorMessage & vbCrLf & vbCrLf & strModLanguage(58) & CrashFile
     End Sub
@@ -20,10 +20,10 @@ Public Class frmCrashLog
         If SendEmail(Report, False, DecypherToText(My.Settings.mFrom, MailSettingsCipherLevel), DecypherToText(My.Settings.mPW, MailSettingsCipherLevel),
                      DecypherToText(My.Settings.mTo, MailSettingsCipherLevel), DecypherToText(My.Settings.mClientHost, MailSettingsCipherLevel),
                      {CrashFile}, "Crash: ", My.Settings.mSSL, False, My.Settings.mPort) Then
-            MsgBox(strLanguage_Crush(5), MsgBoxStyle.Information)
+            MsgBox(strLanguage_CrashLog(5), MsgBoxStyle.Information)
             Close()
         Else
-            MsgBox(strLanguage_Crush(6), MsgBoxStyle.Exclamation)
+            MsgBox(strLanguage_CrashLog(6), MsgBoxStyle.Exclamation)
         End If
     End Sub
 End Class

@@ -49,7 +49,7 @@ Partial Class frmPermutation
     Friend WithEvents mniBootstrapConfidenceIntervals As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblAlpha As System.Windows.Forms.Label
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
-    Friend WithEvents mniComarisonWithMeanModel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mniComparisonWithMeanModel As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mniOverUnderEstimation As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mniSKFactorsAffectingCost As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mniPartialComparison As System.Windows.Forms.ToolStripMenuItem

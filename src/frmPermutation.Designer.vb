@@ -36,7 +36,7 @@ Partial Class frmPermutation
         Me.mniLocalErrors = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniGlobalErrors = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniActionsMenu = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mniComarisonWithMeanModel = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mniComparisonWithMeanModel = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniPredictionModels = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniOverUnderEstimation = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniFactorsAffectingCost = New System.Windows.Forms.ToolStripMenuItem()
@@ -44,7 +44,7 @@ Partial Class frmPermutation
         Me.mniPartialComparisonForSmallProjects = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniPartialComparisonForHighProjects = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniBootstrapConfidenceIntervals = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mniScottKnot = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mniScottKnott = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniSKFactorsAffectingCost = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniGraphsMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniGraphComparisonWithMeanModels = New System.Windows.Forms.ToolStripMenuItem()
@@ -67,7 +67,7 @@ Partial Class frmPermutation
         Me.mniGraphBootstrapConfidenceIntervals = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniBootstrapDistribution = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniRECBootstrapConfidenceIntervals = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mniGraphScottKnot = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mniGraphScottKnott = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniScottKnottClustersRECCurves = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniScottKnottPredictionModelsRECCurves = New System.Windows.Forms.ToolStripMenuItem()
         Me.mniGraphSKFactorsAffectingCost = New System.Windows.Forms.ToolStripMenuItem()
@@ -291,18 +291,18 @@ Partial Class frmPermutation
         '
         'mniActionsMenu
         '
-        Me.mniActionsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mniComarisonWithMeanModel, Me.mniPredictionModels, Me.mniOverUnderEstimation, Me.mniFactorsAffectingCost, Me.mniPartialComparison, Me.mniBootstrapConfidenceIntervals, Me.mniScottKnot, Me.mniSKFactorsAffectingCost})
+        Me.mniActionsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mniComparisonWithMeanModel, Me.mniPredictionModels, Me.mniOverUnderEstimation, Me.mniFactorsAffectingCost, Me.mniPartialComparison, Me.mniBootstrapConfidenceIntervals, Me.mniScottKnott, Me.mniSKFactorsAffectingCost})
         Me.mniActionsMenu.ForeColor = System.Drawing.SystemColors.ControlText
         Me.mniActionsMenu.Name = "mniActionsMenu"
         Me.mniActionsMenu.Size = New System.Drawing.Size(62, 20)
         Me.mniActionsMenu.Text = "&Analysis"
         '
-        'mniComarisonWithMeanModel
+        'mniComparisonWithMeanModel
         '
-        Me.mniComarisonWithMeanModel.Name = "mniComarisonWithMeanModel"
-        Me.mniComarisonWithMeanModel.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.E), System.Windows.Forms.Keys)
-        Me.mniComarisonWithMeanModel.Size = New System.Drawing.Size(429, 22)
-        Me.mniComarisonWithMeanModel.Text = "Comparison with the Mean Model"
+        Me.mniComparisonWithMeanModel.Name = "mniComparisonWithMeanModel"
+        Me.mniComparisonWithMeanModel.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.E), System.Windows.Forms.Keys)
+        Me.mniComparisonWithMeanModel.Size = New System.Drawing.Size(429, 22)
+        Me.mniComparisonWithMeanModel.Text = "Comparison with the Mean Model"
         '
         'mniPredictionModels
         '
@@ -354,12 +354,12 @@ Partial Class frmPermutation
         Me.mniBootstrapConfidenceIntervals.Size = New System.Drawing.Size(429, 22)
         Me.mniBootstrapConfidenceIntervals.Text = "Bootstrap for Error Distribution"
         '
-        'mniScottKnot
+        'mniScottKnott
         '
-        Me.mniScottKnot.Name = "mniScottKnot"
-        Me.mniScottKnot.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
-        Me.mniScottKnot.Size = New System.Drawing.Size(429, 22)
-        Me.mniScottKnot.Text = "Scott-Knott Algorithm for Multiple Comparisons"
+        Me.mniScottKnott.Name = "mniScottKnott"
+        Me.mniScottKnott.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
+        Me.mniScottKnott.Size = New System.Drawing.Size(429, 22)
+        Me.mniScottKnott.Text = "Scott-Knott Algorithm for Multiple Comparisons"
         '
         'mniSKFactorsAffectingCost
         '
@@ -370,7 +370,7 @@ Partial Class frmPermutation
         '
         'mniGraphsMenu
         '
-        Me.mniGraphsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mniGraphComparisonWithMeanModels, Me.mniGraphPredictionModels, Me.mniGraphOverUnderEstimation, Me.mniGraphForFactorAffectingCost, Me.mniGraphPartialComparison, Me.mniGraphBootstrapConfidenceIntervals, Me.mniGraphScottKnot, Me.mniGraphSKFactorsAffectingCost})
+        Me.mniGraphsMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mniGraphComparisonWithMeanModels, Me.mniGraphPredictionModels, Me.mniGraphOverUnderEstimation, Me.mniGraphForFactorAffectingCost, Me.mniGraphPartialComparison, Me.mniGraphBootstrapConfidenceIntervals, Me.mniGraphScottKnott, Me.mniGraphSKFactorsAffectingCost})
         Me.mniGraphsMenu.Name = "mniGraphsMenu"
         Me.mniGraphsMenu.Size = New System.Drawing.Size(56, 20)
         Me.mniGraphsMenu.Text = "&Graphs"
@@ -504,12 +504,12 @@ Partial Class frmPermutation
         Me.mniRECBootstrapConfidenceIntervals.Size = New System.Drawing.Size(260, 22)
         Me.mniRECBootstrapConfidenceIntervals.Text = "REC Bootstrap Confidence Intervals"
         '
-        'mniGraphScottKnot
+        'mniGraphScottKnott
         '
-        Me.mniGraphScottKnot.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mniScottKnottClustersRECCurves, Me.mniScottKnottPredictionModelsRECCurves})
-        Me.mniGraphScottKnot.Name = "mniGraphScottKnot"
-        Me.mniGraphScottKnot.Size = New System.Drawing.Size(447, 22)
-        Me.mniGraphScottKnot.Text = "Graphs for Scott-Knott Algorithm for Multiple Comparisons"
+        Me.mniGraphScottKnott.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mniScottKnottClustersRECCurves, Me.mniScottKnottPredictionModelsRECCurves})
+        Me.mniGraphScottKnott.Name = "mniGraphScottKnott"
+        Me.mniGraphScottKnott.Size = New System.Drawing.Size(447, 22)
+        Me.mniGraphScottKnott.Text = "Graphs for Scott-Knott Algorithm for Multiple Comparisons"
         '
         'mniScottKnottClustersRECCurves
         '

@@ -217,13 +217,13 @@ Partial Public Class frmPermutation
 
 #End Region
 
-#Region "mniComarisonWithMeanModel_Click"
-    Private Sub mniComarisonWithMeanModel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniComarisonWithMeanModel.Click
+#Region "mniComparisonWithMeanModel_Click"
+    Private Sub mniComparisonWithMeanModel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniComparisonWithMeanModel.Click
         Try
             If dgvData.ColumnCount > 0 AndAlso dgvData.RowCount > 1 Then
                 With New frmMeanModelPermutationDialog
                     .frm = Me
-                    .Text = RemMniHotLetter(mniComarisonWithMeanModel)
+                    .Text = RemMniHotLetter(mniComparisonWithMeanModel)
                     If .ShowDialog() = DialogResult.OK Then
                         ' PermutationState stays -1 while a test runs or after one fails. The
                         ' graph menus accept only 1, so they stay blocked until a run completes.
@@ -312,7 +312,7 @@ Partial Public Class frmPermutation
         If PermutationState = 1 Then
             R_Sub_GraphMeanModelPermutationDistribution()
         Else
-            MsgBox(strLanguage_Permutation(17).Replace("{PermutationTest}", RemMniHotLetter(mniComarisonWithMeanModel)), MsgBoxStyle.Exclamation)
+            MsgBox(strLanguage_Permutation(17).Replace("{PermutationTest}", RemMniHotLetter(mniComparisonWithMeanModel)), MsgBoxStyle.Exclamation)
             Exit Sub
         End If
     End Sub
@@ -328,11 +328,11 @@ Partial Public Class frmPermutation
             ' AOC and EL start at -1 and are used only if TypeBox returns True. Decimal.ToString
             ' follows the current culture, so 0.5 reaches R as "0,5" where the comma is the
             ' decimal separator.
-            If TypeBox(strLanguage_Permutation(16), AOC, EL, False, RemMniHotLetter(mniComarisonWithMeanModel), -1D, -1D, 0, 0, True) Then
+            If TypeBox(strLanguage_Permutation(16), AOC, EL, False, RemMniHotLetter(mniComparisonWithMeanModel), -1D, -1D, 0, 0, True) Then
                 R_Sub_GraphMeanModelRECCurves(MeanModelErrorArrayName, MeanModelPredictionArrayName, AOC.ToString, EL.ToString)
             End If
         Else
-            MsgBox(strLanguage_Permutation(17).Replace("{PermutationTest}", RemMniHotLetter(mniComarisonWithMeanModel)), MsgBoxStyle.Exclamation)
+            MsgBox(strLanguage_Permutation(17).Replace("{PermutationTest}", RemMniHotLetter(mniComparisonWithMeanModel)), MsgBoxStyle.Exclamation)
             Exit Sub
         End If
     End Sub
@@ -421,7 +421,7 @@ Partial Public Class frmPermutation
     ''' directly.
     ''' </summary>
     Private Sub bwPermutation_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwPermutation.DoWork
-        fncPermuation()
+        fncPermutation()
     End Sub
 #End Region
 

@@ -463,7 +463,7 @@ Partial Public Class frmPermutation
 
 #Region "Bibliography"
 
-    Private Sub mniScottKnot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniScottKnot.Click
+    Private Sub mniScottKnott_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniScottKnott.Click
 
         ' The counter is 1 on the first caught failure, which is the only case that offers the
         ' library download.

@@ -5,7 +5,7 @@ Imports RDotNet
 Partial Public Class frmPermutation
 	Inherits System.Windows.Forms.Form
 
-	Private Sub fncPermuation()
+	Private Sub fncPermutation()
 
 		' Refuses a second run while one is active.
 		If isPermutating = False Then
@@ -178,7 +178,7 @@ Partial Public Class frmPermutation
 						T_Test_P_Value = Rdo.Evaluate("t.test(Set1, Set2, alternative=""two.sided"", mu=0, paired=T)$p.value").AsNumeric.FirstOrDefault
 						' Both paired tests need sets of equal length, which the row count check
 						' above ensures.
-						WilcoxonPvaue = Rdo.Evaluate("wilcox.test(Set1, Set2, alternative=""two.sided"", mu=0, paired=T)$p.value").AsNumeric.FirstOrDefault
+						WilcoxonPValue = Rdo.Evaluate("wilcox.test(Set1, Set2, alternative=""two.sided"", mu=0, paired=T)$p.value").AsNumeric.FirstOrDefault
 
 						'Creating strings out of variables for displaying them in the workspace-box:
 						'Only needs to be done when "ShowWorkSpaceText" is set to "True",
@@ -243,15 +243,15 @@ Partial Public Class frmPermutation
 
 						End If
 
-						strWilcoxonPvaue = strLanguage_Permutation(86) & WilcoxonPvaue
+						strWilcoxonPValue = strLanguage_Permutation(86) & WilcoxonPValue
 
-						If WilcoxonPvaue <= SignificanceLvl Then
+						If WilcoxonPValue <= SignificanceLvl Then
 
-							strWilcoxonPvaue &= vbNewLine & strLanguage_Permutation(23) & SignificanceLvl
+							strWilcoxonPValue &= vbNewLine & strLanguage_Permutation(23) & SignificanceLvl
 
 						Else
 
-							strWilcoxonPvaue &= vbNewLine & strLanguage_Permutation(29) & SignificanceLvl
+							strWilcoxonPValue &= vbNewLine & strLanguage_Permutation(29) & SignificanceLvl
 
 						End If
 
@@ -268,7 +268,7 @@ Partial Public Class frmPermutation
 						End If
 
 						SetOutputText("")
-						SetOutputText(strLanguage_Permutation(210) & vbNewLine & strLanguage_Permutation(211) & vbNewLine & txtMeanMedian.Text & vbNewLine & vbNewLine & strLanguage_Permutation(212) & vbNewLine & strObservedKS & vbNewLine & vbNewLine & strPvalueREC & vbNewLine & vbNewLine & strT_Test_P_Value & vbNewLine & vbNewLine & strWilcoxonPvaue & vbNewLine & vbNewLine & GetTimeDifference(My.Computer.Clock.LocalTime - InitialTime, "default"))
+						SetOutputText(strLanguage_Permutation(210) & vbNewLine & strLanguage_Permutation(211) & vbNewLine & txtMeanMedian.Text & vbNewLine & vbNewLine & strLanguage_Permutation(212) & vbNewLine & strObservedKS & vbNewLine & vbNewLine & strPvalueREC & vbNewLine & vbNewLine & strT_Test_P_Value & vbNewLine & vbNewLine & strWilcoxonPValue & vbNewLine & vbNewLine & GetTimeDifference(My.Computer.Clock.LocalTime - InitialTime, "default"))
 
 						If TaskbarManager.IsPlatformSupported = True Then
 
@@ -288,7 +288,7 @@ Partial Public Class frmPermutation
 
 					' Starts at -1 so the first increment gives index 0 into the triangle arrays.
 					' These are filled row by row: (1,2), (1,3), ..., (2,3), ...
-					PermuationRunCount = -1
+					PermutationRunCount = -1
 
 					'Donig the paramter-settings for enabling the progress bars
 					'and 'process cancelled' values for permutating:
@@ -303,7 +303,7 @@ Partial Public Class frmPermutation
 					InitialTime = My.Computer.Clock.LocalTime()
 
 					ReDim TrianglePvalues(CInt(CombinationsCount) - 1)
-					ReDim TriangeObservedKS(CInt(CombinationsCount) - 1)
+					ReDim TriangleObservedKS(CInt(CombinationsCount) - 1)
 
 					'Work out the overall percentage status of the progressbar.
 					'Then percentages for each run of the Triangle matrix:
@@ -319,18 +319,18 @@ Partial Public Class frmPermutation
 
 								If isCancelledPermutation = False Then
 
-									PermuationRunCount += 1
+									PermutationRunCount += 1
 
 									'Calculate permutation progress percentage:
-									Dim pbOverall_percentage As Integer = CInt(CDbl((PermuationRunCount + 1) / CombinationsCount) * 100)
+									Dim pbOverall_percentage As Integer = CInt(CDbl((PermutationRunCount + 1) / CombinationsCount) * 100)
 
 									'Calculate and set the percentage status of the progressbars:
 									Call SetPBOverallValue(pbOverall_percentage)
 
 									'Get the observed KS-values:
-									TriangeObservedKS(PermuationRunCount) = Rdo.Evaluate("ks.test(Set" & row_lyr + 1 & ", Set" & col_lyr + 1 & ")$statistic").AsNumeric.FirstOrDefault
+									TriangleObservedKS(PermutationRunCount) = Rdo.Evaluate("ks.test(Set" & row_lyr + 1 & ", Set" & col_lyr + 1 & ")$statistic").AsNumeric.FirstOrDefault
 
-									PairedSamplesPermutation(Me, row_lyr, col_lyr, Permuted, T_Repetition, n_NumberOfErrors, MaximumVerticalDeviation, pValueRecNumerator, TriangeObservedKS(PermuationRunCount), txtf_Permuted, strMaxVerticalDev, DatasetNames, G_PermutationIndices)
+									PairedSamplesPermutation(Me, row_lyr, col_lyr, Permuted, T_Repetition, n_NumberOfErrors, MaximumVerticalDeviation, pValueRecNumerator, TriangleObservedKS(PermutationRunCount), txtf_Permuted, strMaxVerticalDev, DatasetNames, G_PermutationIndices)
 
 									If isCancelledPermutation = False Then
 
@@ -343,7 +343,7 @@ Partial Public Class frmPermutation
 										' permutations, so a count of 0 still gives 1 /
 										' (T_Repetition + 1). For example, 49 with 999 repetitions
 										' gives 50 / 1000 = 0.05.
-										TrianglePvalues(PermuationRunCount) = pValueRec
+										TrianglePvalues(PermutationRunCount) = pValueRec
 
 										'Creating strings out of variables for displaying them in the workspace-box:
 										'Only needs to be done when "ShowWorkSpaceText" is set to "True",
@@ -418,7 +418,7 @@ Partial Public Class frmPermutation
 
 						Dim CpData As List(Of String) = Nothing
 						Dim strPvalue As String = ArrayBox(TriangleMatrix(DatasetNames, TrianglePvalues, MaxTextSize, MaxRoundNum, SigLvl, CpData), vbTab)
-						Dim strKS_value As String = ArrayBox(TriangleMatrix(DatasetNames, TriangeObservedKS, MaxTextSize, MaxRoundNum, MinDouble, Nothing), vbTab)
+						Dim strKS_value As String = ArrayBox(TriangleMatrix(DatasetNames, TriangleObservedKS, MaxTextSize, MaxRoundNum, MinDouble, Nothing), vbTab)
 
 						SetOutputText("")
 						SetOutputText(strLanguage_Permutation(213) & vbNewLine & strLanguage_Permutation(214) & vbNewLine & txtMeanMedian.Text & vbNewLine & vbNewLine & strLanguage_Permutation(215) & vbNewLine & strLanguage_Permutation(70) & vbNewLine & strKS_value & vbNewLine & vbNewLine & strLanguage_Permutation(123) & vbNewLine & strPvalue & vbNewLine & vbNewLine & GetTimeDifference(My.Computer.Clock.LocalTime - InitialTime, "default"))
@@ -515,7 +515,7 @@ Partial Public Class frmPermutation
 		' Results exist only after a completed run has set PermutationState to 2.
 		If PermutationState = 2 Then
 
-			Call fncPermutationDistributon()
+			Call fncPermutationDistribution()
 
 		Else
 

@@ -15,7 +15,7 @@ Partial Public Class frmPermutation
         If dgvData.ColumnCount > 0 AndAlso dgvData.RowCount > 1 Then
             Dim frmSKDialog As New frmScottKnottDialog
             With frmSKDialog
-                .Text = RemMniHotLetter(mniScottKnot)
+                .Text = RemMniHotLetter(mniScottKnott)
                 .frm = Me
 
                 If dgvData.SelectedColumns.Count > 0 Then
@@ -56,22 +56,22 @@ Partial Public Class frmPermutation
             Dim columnList As List(Of Double) = R_Func_ScottKnott(dtVariables, SelectedIndexes, i_BlomTransform, _
                                                                   d_AlphaLevel, dXBarSK, ScottKnottVariablesNames)
 
-            Dim stbScottKnot As New System.Text.StringBuilder()
-            stbScottKnot.AppendLine(strLanguage_Permutation(228))
-            stbScottKnot.AppendLine(strLanguage_Permutation(229))
-            stbScottKnot.AppendLine()
+            Dim stbScottKnott As New System.Text.StringBuilder()
+            stbScottKnott.AppendLine(strLanguage_Permutation(228))
+            stbScottKnott.AppendLine(strLanguage_Permutation(229))
+            stbScottKnott.AppendLine()
 
-            stbScottKnot.AppendLine(strLanguage_Permutation(135) & Math.Round(columnList(0), MaxRoundNum))
-            stbScottKnot.AppendLine(strLanguage_Permutation(136) & Math.Round(columnList(1), MaxRoundNum))
-            stbScottKnot.AppendLine(strLanguage_Permutation(137) & Math.Round(columnList(2), MaxRoundNum))
-            stbScottKnot.AppendLine(strLanguage_Permutation(138) & Math.Round(columnList(3), MaxRoundNum))
-            stbScottKnot.AppendLine()
+            stbScottKnott.AppendLine(strLanguage_Permutation(135) & Math.Round(columnList(0), MaxRoundNum))
+            stbScottKnott.AppendLine(strLanguage_Permutation(136) & Math.Round(columnList(1), MaxRoundNum))
+            stbScottKnott.AppendLine(strLanguage_Permutation(137) & Math.Round(columnList(2), MaxRoundNum))
+            stbScottKnott.AppendLine(strLanguage_Permutation(138) & Math.Round(columnList(3), MaxRoundNum))
+            stbScottKnott.AppendLine()
 
-            stbScottKnot.AppendLine(strLanguage_Permutation(230))
-            stbScottKnot.AppendLine()
+            stbScottKnott.AppendLine(strLanguage_Permutation(230))
+            stbScottKnott.AppendLine()
 
-            stbScottKnot.AppendLine(strLanguage_Permutation(140))
-            stbScottKnot.AppendLine()
+            stbScottKnott.AppendLine(strLanguage_Permutation(140))
+            stbScottKnott.AppendLine()
 
             ' The column width is the largest of MaxTextSize and the two header lengths. For
             ' example, MaxTextSize 10 with headers of 14 and 9 characters gives 14.
@@ -88,28 +88,28 @@ Partial Public Class frmPermutation
 
             ' The index column is as wide as the digit count of the row count plus one for the
             ' ")". For example, 12 rows give width 3, which fits "11)".
-            stbScottKnot.AppendLine(SpaceAString("", dXBarSK.Length.ToString.Length + 1, "None") & " " & _
+            stbScottKnott.AppendLine(SpaceAString("", dXBarSK.Length.ToString.Length + 1, "None") & " " & _
                                     SpaceAString(strLanguage_Permutation(142), i_MaxSize, "Right") & " " & _
                                     SpaceAString(strLanguage_Permutation(143), i_MaxSize, "Right"))
 
             For i As Integer = 0 To dXBarSK.Length - 1
-                stbScottKnot.AppendLine(SpaceAString(i & ")", dXBarSK.Length.ToString.Length + 1, "None") & " " & _
+                stbScottKnott.AppendLine(SpaceAString(i & ")", dXBarSK.Length.ToString.Length + 1, "None") & " " & _
                                     SpaceAString(dXBarSK(i).ToString, i_MaxSize, "Right") & " " & _
                                     SpaceAString(ScottKnottVariablesNames(i), i_MaxSize, "Right"))
             Next
 
             ' The verdict compares with the significance level of the dialog's confidence level.
             If columnList(4) < 1 - d_AlphaLevel Then
-                stbScottKnot.AppendLine(strLanguage_Permutation(144))
+                stbScottKnott.AppendLine(strLanguage_Permutation(144))
             Else
-                stbScottKnot.AppendLine(strLanguage_Permutation(145))
+                stbScottKnott.AppendLine(strLanguage_Permutation(145))
             End If
 
-            stbScottKnot.AppendLine()
+            stbScottKnott.AppendLine()
 
-            stbScottKnot.AppendLine(GetTimeDifference(timebegin, My.Computer.Clock.LocalTime, "Default"))
+            stbScottKnott.AppendLine(GetTimeDifference(timebegin, My.Computer.Clock.LocalTime, "Default"))
 
-            rtbOutput.Text = "" : rtbOutput.Text = stbScottKnot.ToString
+            rtbOutput.Text = "" : rtbOutput.Text = stbScottKnott.ToString
 
             rtbWorkspace.Text = ""
 
@@ -131,16 +131,16 @@ Partial Public Class frmPermutation
     Private Sub mniScottKnottClustersRECCurves_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniScottKnottClustersRECCurves.Click
         ' Graphs are drawn only after a finished Scott-Knott run in this form.
         If PermutationState <> 8 Then
-            MsgBox(strLanguage_Permutation(17).Replace("{PermutationTest}", RemMniHotLetter(mniScottKnot)), MsgBoxStyle.Exclamation)
+            MsgBox(strLanguage_Permutation(17).Replace("{PermutationTest}", RemMniHotLetter(mniScottKnott)), MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
         Dim xLabelText As String = ""
         ' Each prompt returning False stops the handler without running the script.
-        If Not TypeBox(strLanguage_Permutation(147), xLabelText, False, RemMniHotLetter(mniScottKnot), False, False, -1D, -1D, False, False, False, 0, 0, True) Then Exit Sub
+        If Not TypeBox(strLanguage_Permutation(147), xLabelText, False, RemMniHotLetter(mniScottKnott), False, False, -1D, -1D, False, False, False, 0, 0, True) Then Exit Sub
 
         Dim xLimEnd As Decimal = 0
-        If Not TypeBox(strLanguage_Permutation(146), xLimEnd, RemMniHotLetter(mniScottKnot), -1D, -1D, 0, 0, True) Then Exit Sub
+        If Not TypeBox(strLanguage_Permutation(146), xLimEnd, RemMniHotLetter(mniScottKnott), -1D, -1D, 0, 0, True) Then Exit Sub
 
         Dim strSelectedPath As String = strFunctions & "Scott Knott Algorithm\[Main Graph] Graph for Clusters of ScottKnott Algorithm.r"
         ' The array alternates placeholder and value: "{xLabelText}" with the label, then
@@ -150,15 +150,15 @@ Partial Public Class frmPermutation
 
     Private Sub mniScottKnottPredictionModelsRECCurves_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniScottKnottPredictionModelsRECCurves.Click
         If PermutationState <> 8 Then
-            MsgBox(strLanguage_Permutation(17).Replace("{PermutationTest}", RemMniHotLetter(mniScottKnot)), MsgBoxStyle.Exclamation)
+            MsgBox(strLanguage_Permutation(17).Replace("{PermutationTest}", RemMniHotLetter(mniScottKnott)), MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
         Dim xLabelText As String = ""
-        If Not TypeBox(strLanguage_Permutation(147), xLabelText, False, RemMniHotLetter(mniScottKnot), False, False, -1D, -1D, False, False, False, 0, 0, True) Then Exit Sub
+        If Not TypeBox(strLanguage_Permutation(147), xLabelText, False, RemMniHotLetter(mniScottKnott), False, False, -1D, -1D, False, False, False, 0, 0, True) Then Exit Sub
 
         Dim xLimEnd As Decimal = 0
-        If Not TypeBox(strLanguage_Permutation(146), xLimEnd, RemMniHotLetter(mniScottKnot), -1D, -1D, 0, 0, True) Then Exit Sub
+        If Not TypeBox(strLanguage_Permutation(146), xLimEnd, RemMniHotLetter(mniScottKnott), -1D, -1D, 0, 0, True) Then Exit Sub
 
         Dim strSelectedPath As String = strFunctions & "Scott Knott Algorithm\[Second Graph] Graph of Multiple Prediction Models.r"
         RSource(strSelectedPath, -1, {"{xLabelText}", xLabelText, "{xLimEnd}", xLimEnd.ToString}, True)
@@ -399,7 +399,7 @@ Partial Public Class frmPermutation
         txtMeanMedian.Text = String.Empty
         strPvalueREC = String.Empty
         strT_Test_P_Value = String.Empty
-        strWilcoxonPvaue = String.Empty
+        strWilcoxonPValue = String.Empty
         strPermutations = String.Empty
         strMultiColumnPermutations = String.Empty
         strKsPvalue = String.Empty

@@ -26,8 +26,8 @@ Partial Public Class frmPermutation
     Friend WithEvents tcResults As System.Windows.Forms.TabControl
     Friend WithEvents tpOutputWindow As System.Windows.Forms.TabPage
     Friend WithEvents tpWorkspaceWindow As System.Windows.Forms.TabPage
-    Friend WithEvents mniScottKnot As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mniGraphScottKnot As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mniScottKnott As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mniGraphScottKnott As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mniScottKnottClustersRECCurves As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mniScottKnottPredictionModelsRECCurves As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mniSKFactorsAffectingCostClustersGraph As System.Windows.Forms.ToolStripMenuItem
@@ -82,15 +82,15 @@ Partial Public Class frmPermutation
     Private MaximumVerticalDeviation() As Double
     Private pValueRecNumerator As Double = 0.0R, pValueRec As Double, MaxVerticalDevMainSample As Double = 0.0R
     Public T_Repetition As Integer = 0
-    Private T_Test_P_Value As Double = 0.0R, WilcoxonPvaue As Double = 0.0R
+    Private T_Test_P_Value As Double = 0.0R, WilcoxonPValue As Double = 0.0R
     Private MeanValues(), MedianValues(), TrianglePvalues() As Double
     ''' <summary>
     ''' Decimal holds whole numbers exactly up to about 7.9e28, far beyond Long's 9.2e18, so a large
     ''' combinations count stays exact. Going past that limit raises OverflowException instead of
     ''' losing precision.
     ''' </summary>
-    Private PermuationRunCount As Integer = -1, CombinationsCount As Decimal
-    Private TriangeObservedKS() As Double
+    Private PermutationRunCount As Integer = -1, CombinationsCount As Decimal
+    Private TriangleObservedKS() As Double
 
     Public DatasetNames() As String
     Private txtf_Permuted As New TextBox, txtIndices As New TextBox
@@ -99,7 +99,7 @@ Partial Public Class frmPermutation
     ''' strMeanMedian(2) has three elements, indices 0 to 2.
     ''' </summary>
     Private strMeanMedian(2) As String, txtMeanMedian As New TextBox, strPvalueREC As String
-    Private strT_Test_P_Value As String, strWilcoxonPvaue As String
+    Private strT_Test_P_Value As String, strWilcoxonPValue As String
     Private strPermutations As String, strMultiColumnPermutations As String, strKsPvalue As String
     Public OverUnderEstErrorArrayName As String, MeanModelErrorArrayName As String, MeanModelPredictionArrayName As String
     Private PartialComparisonError1Name As String, PartialComparisonError2Name As String

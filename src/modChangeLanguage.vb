@@ -513,9 +513,9 @@ Module modChangeLanguage
     ''' ----------------------------------------------------------------------------------------------------
     ''' <summary> Crash new language </summary>
     ''' ----------------------------------------------------------------------------------------------------
-    Public Sub Crush_Language(ByVal frm As frmCrashLog)
+    Public Sub CrashLog_Language(ByVal frm As frmCrashLog)
         With frm
-            Dim strLanguage As String() = ReadFile(strLanguageFolders & CurrentLanguage & "\" & .Name & ".lng", .strLanguage_Crush, "ReadToEnd", False, 1)
+            Dim strLanguage As String() = ReadFile(strLanguageFolders & CurrentLanguage & "\" & .Name & ".lng", .strLanguage_CrashLog, "ReadToEnd", False, 1)
             On Error Resume Next
             .Text = strLanguage(1)
             .btnCancel.Text = strLanguage(2)
@@ -563,7 +563,7 @@ Module modChangeLanguage
             .mniDatasetToRecC.Text = strLanguage(83)
             .mniDatasetToCSV.Text = strLanguage(102)
 
-            .mniComarisonWithMeanModel.Text = strLanguage(174)
+            .mniComparisonWithMeanModel.Text = strLanguage(174)
             .mniPredictionModels.Text = strLanguage(13)
             .mniOverUnderEstimation.Text = strLanguage(175)
             .mniFactorsAffectingCost.Text = strLanguage(176)
@@ -571,7 +571,7 @@ Module modChangeLanguage
             .mniPartialComparisonForSmallProjects.Text = strLanguage(204)
             .mniPartialComparisonForHighProjects.Text = strLanguage(205)
             .mniBootstrapConfidenceIntervals.Text = strLanguage(7)
-            .mniScottKnot.Text = strLanguage(178)
+            .mniScottKnott.Text = strLanguage(178)
             .mniSKFactorsAffectingCost.Text = strLanguage(179)
             .mniGraphComparisonWithMeanModels.Text = strLanguage(180)
             .mniMeanModelPermutationDistr.Text = strLanguage(188)
@@ -593,7 +593,7 @@ Module modChangeLanguage
             .mniGraphBootstrapConfidenceIntervals.Text = strLanguage(185)
             .mniBootstrapDistribution.Text = strLanguage(196)
             .mniRECBootstrapConfidenceIntervals.Text = strLanguage(197)
-            .mniGraphScottKnot.Text = strLanguage(186)
+            .mniGraphScottKnott.Text = strLanguage(186)
             .mniScottKnottClustersRECCurves.Text = strLanguage(198)
             .mniScottKnottPredictionModelsRECCurves.Text = strLanguage(199)
             .mniGraphSKFactorsAffectingCost.Text = strLanguage(187)
@@ -605,7 +605,7 @@ Module modChangeLanguage
             .mniMeanModel.ToolTipText = strLanguage_Tips(1)
             .mniLocalErrors.ToolTipText = strLanguage_Tips(2)
             .mniGlobalErrors.ToolTipText = strLanguage_Tips(3)
-            .mniComarisonWithMeanModel.ToolTipText = strLanguage_Tips(4)
+            .mniComparisonWithMeanModel.ToolTipText = strLanguage_Tips(4)
             .mniPredictionModels.ToolTipText = strLanguage_Tips(5)
             .mniOverUnderEstimation.ToolTipText = strLanguage_Tips(6)
             .mniFactorsAffectingCost.ToolTipText = strLanguage_Tips(7)
@@ -615,7 +615,7 @@ Module modChangeLanguage
             .mniPartialComparisonForHighProjects.ToolTipText = strLanguage_Tips(8)
             .mniPartialComparisonForSmallProjects.ToolTipText = strLanguage_Tips(8)
             .mniBootstrapConfidenceIntervals.ToolTipText = strLanguage_Tips(9)
-            .mniScottKnot.ToolTipText = strLanguage_Tips(10)
+            .mniScottKnott.ToolTipText = strLanguage_Tips(10)
             .mniSKFactorsAffectingCost.ToolTipText = strLanguage_Tips(11)
         End With
     End Sub

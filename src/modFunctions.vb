@@ -525,7 +525,7 @@ Module modFunctions
     End Sub
 #End Region
 
-    Public Sub fncPermutationDistributon()
+    Public Sub fncPermutationDistribution()
         Dim strEmpty As String = String.Empty
         RSource(strFunctions & "[Graph] Permutation Distribution.txt", 2, , True)
     End Sub
@@ -919,7 +919,7 @@ Module modFunctions
     ''' MeanUpperLimit, and callers index by position. The sourced scripts must leave these names
     ''' and bootstrapInitial in the R session. An empty R vector gives 0 through FirstOrDefault.
     ''' </summary>
-    Public Function R_Func_BootstrapCi(ByVal dblErrorArray As List(Of Double), ByVal ConfidenceLevel As Double, ByVal BootstraSamplesNum As Int32, ByRef ReturnedMatrix As RDotNet.NumericMatrix) As List(Of Double)
+    Public Function R_Func_BootstrapCi(ByVal dblErrorArray As List(Of Double), ByVal ConfidenceLevel As Double, ByVal BootstrapSamplesNum As Int32, ByRef ReturnedMatrix As RDotNet.NumericMatrix) As List(Of Double)
         Dim lstResults As New List(Of Double)
 
         'Assign error 
@@ -928,7 +928,7 @@ Module modFunctions
 
         'Assign other variables
         Rdo.Evaluate("ConfidenceLevel <- " & ConfidenceLevel.ToString(Globalization.CultureInfo.InvariantCulture))
-        Rdo.Evaluate("BootstrapSamplesNum <- " & BootstraSamplesNum.ToString)
+        Rdo.Evaluate("BootstrapSamplesNum <- " & BootstrapSamplesNum.ToString)
 
         RSource({strFunctions & "Estimation of Bootstrap CI\[Function] Bootstrap CI function.R", _
                       strFunctions & "Estimation of Bootstrap CI\[Funtion] Bootstrap REC curves.R"})
@@ -980,17 +980,17 @@ Module modFunctions
 #Region "Estimation of OverUnderEstimations"
     ''' <summary>
     ''' The result order is UnderEstimated, OverEstimated, ObservedDistance, pValueREC, tTestResult,
-    ''' MannWhitneyTestResult. dlbMaximumVerticalDeviation receives the whole vector.
+    ''' MannWhitneyTestResult. dblMaximumVerticalDeviation receives the whole vector.
     ''' </summary>
-    Public Function R_Func_EstimationOfOverUnderEstimation(ByVal dblErrorArray() As Double, ByVal dlbArIndicatorVar() As Double, ByVal B As Int32, _
-                                                            ByRef dlbMaximumVerticalDeviation() As Double) As List(Of Double)
+    Public Function R_Func_EstimationOfOverUnderEstimation(ByVal dblErrorArray() As Double, ByVal dblArIndicatorVar() As Double, ByVal B As Int32, _
+                                                            ByRef dblMaximumVerticalDeviation() As Double) As List(Of Double)
         Dim lstResults As New List(Of Double)
 
         'Expressing the vectors 
         Dim rArdblErrorArray As RDotNet.NumericVector = Rdo.CreateNumericVector(dblErrorArray)
-        Dim rArdlbArIndicatorVar As RDotNet.NumericVector = Rdo.CreateNumericVector(dlbArIndicatorVar)
+        Dim rArdblArIndicatorVar As RDotNet.NumericVector = Rdo.CreateNumericVector(dblArIndicatorVar)
         Rdo.SetSymbol("ErrorArray", rArdblErrorArray)
-        Rdo.SetSymbol("ArIndicatorVar", rArdlbArIndicatorVar)
+        Rdo.SetSymbol("ArIndicatorVar", rArdblArIndicatorVar)
 
         'Assign values
         Rdo.Evaluate("B = " & B)
@@ -1011,7 +1011,7 @@ Module modFunctions
         lstResults.Add(Rdo.Evaluate("tTestResult <- OverUnderEstimationPermutation$ResultTtest").AsNumeric.FirstOrDefault)
         lstResults.Add(Rdo.Evaluate("MannWhitneyTestResult <- OverUnderEstimationPermutation$ResultMannWhitneyTest").AsNumeric.FirstOrDefault)
 
-        dlbMaximumVerticalDeviation = Rdo.Evaluate("MaximumVerticalDeviation <- OverUnderEstimationPermutation$MaximumVerticalDeviation").AsNumeric.ToArray
+        dblMaximumVerticalDeviation = Rdo.Evaluate("MaximumVerticalDeviation <- OverUnderEstimationPermutation$MaximumVerticalDeviation").AsNumeric.ToArray
 
         Return lstResults
     End Function
@@ -1024,18 +1024,18 @@ Module modFunctions
     End Sub
 #End Region
 
-#Region "Permuation with the mean model"
+#Region "Permutation with the mean model"
     ''' <summary>
     ''' The result order is MeanValueErrors, MedianValueErrors, MeanValueMeanErrors,
     ''' MedianValueMeanErrors, ObservedKSStatistic, pValueRec, tTestResult, WilcoxTestResult. They
     ''' are read by GetSymbol, so the sourced scripts must leave these names in the R session.
     ''' </summary>
-    Public Function R_Func_ComparisonWithMeanModel(ByVal dblArPredictionModel() As Double, ByVal dlbArMeanModel() As Double, ByVal B As Int32, _
-                                                   ByRef dlbMaximumVerticalDeviation() As Double) As List(Of Double)
+    Public Function R_Func_ComparisonWithMeanModel(ByVal dblArPredictionModel() As Double, ByVal dblArMeanModel() As Double, ByVal B As Int32, _
+                                                   ByRef dblMaximumVerticalDeviation() As Double) As List(Of Double)
         Dim lstResults As New List(Of Double)
 
         Dim ArPredictionModel As RDotNet.NumericVector = Rdo.CreateNumericVector(dblArPredictionModel)
-        Dim ArMeanModel As RDotNet.NumericVector = Rdo.CreateNumericVector(dlbArMeanModel)
+        Dim ArMeanModel As RDotNet.NumericVector = Rdo.CreateNumericVector(dblArMeanModel)
 
         Rdo.SetSymbol("ArPredictionModel", ArPredictionModel)
         Rdo.SetSymbol("ArMeanModel", ArMeanModel)
@@ -1057,7 +1057,7 @@ Module modFunctions
         lstResults.Add(Rdo.GetSymbol("pValueRec").AsNumeric.FirstOrDefault)
         lstResults.Add(Rdo.GetSymbol("tTestResult").AsNumeric.FirstOrDefault)
         lstResults.Add(Rdo.GetSymbol("WilcoxTestResult").AsNumeric.FirstOrDefault)
-        dlbMaximumVerticalDeviation = Rdo.GetSymbol("MaximumVerticalDeviationMean").AsNumeric.ToArray
+        dblMaximumVerticalDeviation = Rdo.GetSymbol("MaximumVerticalDeviationMean").AsNumeric.ToArray
 
 
         Return lstResults
@@ -1244,12 +1244,12 @@ Module modFunctions
     ''' The result order is ObservedDistance, pValueREC, tTestResult, MannWhitneyTestResult. The
     ''' projects of each factor level come back through the two ByRef arrays.
     ''' </summary>
-    Public Function R_Func_FactorAffectingCost(ByVal dblArErrors() As Double, ByVal dlbArFactorTwoLevels() As Double, ByVal B As Int32, _
-                                                   ByRef dlbArProjectsLevel1() As Double, ByRef dlbProjectsLevel2() As Double) As List(Of Double)
+    Public Function R_Func_FactorAffectingCost(ByVal dblArErrors() As Double, ByVal dblArFactorTwoLevels() As Double, ByVal B As Int32, _
+                                                   ByRef dblArProjectsLevel1() As Double, ByRef dblArProjectsLevel2() As Double) As List(Of Double)
         Dim lstResults As New List(Of Double)
 
         Dim rArErrors As RDotNet.NumericVector = Rdo.CreateNumericVector(dblArErrors)
-        Dim rArFactorTwoLevels As RDotNet.NumericVector = Rdo.CreateNumericVector(dlbArFactorTwoLevels)
+        Dim rArFactorTwoLevels As RDotNet.NumericVector = Rdo.CreateNumericVector(dblArFactorTwoLevels)
 
         Rdo.SetSymbol("ArErrors", rArErrors)
         Rdo.SetSymbol("ArFactorTwoLevels", rArFactorTwoLevels)
@@ -1264,8 +1264,8 @@ Module modFunctions
                  strFunctions & "Factor affecting Cost (Two levels)\[Output] Permutation for Factor (Two Levels).R"})
 
         'Return array of Predictions
-        dlbArProjectsLevel1 = Rdo.GetSymbol("ProjectsLevel1").AsNumeric.ToArray
-        dlbProjectsLevel2 = Rdo.GetSymbol("ProjectsLevel2").AsNumeric.ToArray
+        dblArProjectsLevel1 = Rdo.GetSymbol("ProjectsLevel1").AsNumeric.ToArray
+        dblArProjectsLevel2 = Rdo.GetSymbol("ProjectsLevel2").AsNumeric.ToArray
 
         'Return
         lstResults.Add(Rdo.GetSymbol("ObservedDistance").AsNumeric.FirstOrDefault)

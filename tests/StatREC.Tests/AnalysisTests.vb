@@ -39,7 +39,7 @@ Public Class AnalysisTests
                                                             f.txtReplicates.Text = "99"
                                                             f.btnOK.PerformClick()
                                                         End Sub)
-            Run(Ui, ws.mniComarisonWithMeanModel)
+            Run(Ui, ws.mniComparisonWithMeanModel)
 
             Assert.Equal(1, ws.PermutationState)
             Assert.Equal(0.525, Value(ws, 119, "ModA"), 9)
@@ -234,7 +234,7 @@ Public Class AnalysisTests
                                                   f.btnReset.PerformClick()
                                               End Sub)
             ChooseThreeModels(Ui, "0.95")
-            Run(Ui, ws.mniScottKnot)
+            Run(Ui, ws.mniScottKnott)
 
             Assert.Equal(8, ws.PermutationState)
             Dim a As String = Cell(ws, "ModA", 2), b As String = Cell(ws, "ModB", 2), c As String = Cell(ws, "ModC", 2)
@@ -250,7 +250,7 @@ Public Class AnalysisTests
             ' the significance level 0.8.
             InCommaCulture(Sub()
                                ChooseThreeModels(Ui, "0,2")
-                               Run(Ui, ws.mniScottKnot)
+                               Run(Ui, ws.mniScottKnott)
                            End Sub)
             Assert.Equal(8, ws.PermutationState)
             Assert.InRange(Rdo.Evaluate("pValueShapiro").AsNumeric.First, 0.05, 0.8)
@@ -321,7 +321,7 @@ Public Class AnalysisTests
                                       End Sub)
             Rdo.Evaluate("wilcox.test <- function(...) stop('R failed on purpose')")
             Try
-                Run(Ui, ws.mniComarisonWithMeanModel)
+                Run(Ui, ws.mniComparisonWithMeanModel)
             Finally
                 Rdo.Evaluate("rm(wilcox.test)")
             End Try
@@ -335,7 +335,7 @@ Public Class AnalysisTests
             ChooseThreeModels(Ui, "0.95")
             Rdo.Evaluate("aov <- function(...) stop('R failed on purpose')")
             Try
-                Run(Ui, ws.mniScottKnot)
+                Run(Ui, ws.mniScottKnott)
             Finally
                 Rdo.Evaluate("rm(aov)")
             End Try
