@@ -160,7 +160,7 @@ Public Class frmBootstrapDialog
     ''' Both text boxes are ReadOnly, so this prompt is their only input, and the text changes only
     ''' when TypeBox returns True.
     ''' </summary>
-    Private Sub txtConfidenceLevel_Enter_MouseClick_(sender As Object, e As EventArgs) Handles txtConfidenceLevel.MouseClick, txtConfidenceLevel.Enter
+    Private Sub txtConfidenceLevel_Enter_MouseClick(sender As Object, e As EventArgs) Handles txtConfidenceLevel.MouseClick, txtConfidenceLevel.Enter
         Dim myDecimal As Decimal = MinDecimal
         If TypeBox(strLanguage_BootstrapDialog(11), myDecimal, "", 0.1D, 0.99D, 0, 0, True) = True Then txtConfidenceLevel.Text = myDecimal
     End Sub

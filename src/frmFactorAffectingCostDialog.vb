@@ -43,14 +43,14 @@ Public Class frmFactorAffectingCostDialog
             DialogResult = Windows.Forms.DialogResult.Cancel
         End Try
     End Sub
-    Private Sub btnLoadLocalErrors_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadFactor.Click
+    Private Sub btnLoadFactor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadFactor.Click
         If lsbVariables.SelectedIndex <> -1 Then
             ' The list box index is used directly, so the list box and both combo boxes must keep
             ' the same column order.
             cbFactor.SelectedItem = cbFactor.Items(lsbVariables.SelectedIndex)
         End If
     End Sub
-    Private Sub btnLoadPredictions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadLocalErrors.Click
+    Private Sub btnLoadLocalErrors_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadLocalErrors.Click
         If lsbVariables.SelectedIndex <> -1 Then
             cbLocalErrors.SelectedItem = cbLocalErrors.Items(lsbVariables.SelectedIndex)
         End If

@@ -50,10 +50,10 @@ Public Class frmGlobalErrorsDialog
     End Sub
 
     Private Sub btnLoadVariables_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadVariables.Click
-        LoadVariablesToLsbPredictions()
+        LoadVariablesToLsbLocalErrors()
     End Sub
 
-    Private Sub LoadVariablesToLsbPredictions()
+    Private Sub LoadVariablesToLsbLocalErrors()
         If lsbFromVariables.SelectedIndices.Count > 0 Then
             ' The source list stays locked so lstSelectedColumnIndexes keeps matching its
             ' selection until Reset.

@@ -94,5 +94,5 @@ Partial Class frmHelp
     Friend WithEvents lblCommands As System.Windows.Forms.Label
     Friend WithEvents txtCommands As System.Windows.Forms.TextBox
     Friend WithEvents btnClose As System.Windows.Forms.Button
-    Public strLanguage_frmHelp() As String
+    Public strLanguage_Help() As String
 End Class

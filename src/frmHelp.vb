@@ -4,9 +4,9 @@
 ''' </summary>
 Public Class frmHelp
     Private Sub frmHelp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        modChangeLanguage.frmHelp_Language(Me)
+        modChangeLanguage.Help_Language(Me)
         modSkin.frmSkin(Me, True, Nothing)
-        txtCommands.Lines = strLanguage_frmHelp.Skip(5).Where(Function(s) s.Trim <> "").ToArray
+        txtCommands.Lines = strLanguage_Help.Skip(5).Where(Function(s) s.Trim <> "").ToArray
         txtCommands.Select(0, 0)
     End Sub
 

@@ -43,7 +43,7 @@ Public Class frmLocalErrorsDialog
     ''' <summary>
     ''' Runs on chkCreateNewSheet.SizeChanged and moves the export option after it.
     ''' </summary>
-    Private Sub chkCreateNewSheet_CheckedChanged(sender As Object, e As EventArgs) Handles chkCreateNewSheet.SizeChanged
+    Private Sub chkCreateNewSheet_SizeChanged(sender As Object, e As EventArgs) Handles chkCreateNewSheet.SizeChanged
         Me.chkExportToFile.Location = New Point(chkCreateNewSheet.Location.X + chkCreateNewSheet.Width + 10, chkExportToFile.Location.Y)
     End Sub
 
@@ -60,7 +60,7 @@ Public Class frmLocalErrorsDialog
         End If
     End Sub
 
-    Private Sub btnLoadVariables_Click(sender As Object, e As EventArgs) Handles btnLoadPredictions.Click
+    Private Sub btnLoadPredictions_Click(sender As Object, e As EventArgs) Handles btnLoadPredictions.Click
         LoadVariablesToLsbPredictions()
     End Sub
 

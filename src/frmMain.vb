@@ -56,7 +56,7 @@ Public Class frmMain
         OpenWorkspace()
     End Sub
 
-    Private Sub btnMeanModel_Click(sender As Object, e As EventArgs) Handles btnMeanModel.Click, btnLocalErrors.Click, btnGlobalErrors.Click
+    Private Sub FunctionButton_Click(sender As Object, e As EventArgs) Handles btnMeanModel.Click, btnLocalErrors.Click, btnGlobalErrors.Click
         Dim Workspace As frmPermutation = OpenWorkspace()
         If Workspace.IsDisposed Then Exit Sub
         If sender Is btnMeanModel Then Workspace.mniMeanModel.PerformClick()

@@ -21,7 +21,7 @@ Public Class frmMeanModelDialog
 
     End Sub
 
-    Private Sub btnLoadVariables_Click(sender As Object, e As EventArgs) Handles btnLoadActualDependentVariable.Click
+    Private Sub btnLoadActualDependentVariable_Click(sender As Object, e As EventArgs) Handles btnLoadActualDependentVariable.Click
 
         If Me.lsbFromVariables.SelectedIndex <> -1 Then
             Me.btnLoadActualDependentVariable.Enabled = False

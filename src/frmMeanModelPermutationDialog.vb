@@ -48,13 +48,13 @@ Public Class frmMeanModelPermutationDialog
         End Try
     End Sub
 
-    Private Sub btnLoadLocalErrors_Click(sender As Object, e As EventArgs) Handles btnLoadLocalErrorsMeanModel.Click
+    Private Sub btnLoadLocalErrorsMeanModel_Click(sender As Object, e As EventArgs) Handles btnLoadLocalErrorsMeanModel.Click
         ' The list box index is reused on the combo items, which holds because all three lists
         ' come from ColumnNames in the same order.
         If lsbVariables.SelectedIndex <> -1 Then cbLocalErrorsMeanModel.SelectedItem = cbLocalErrorsMeanModel.Items(lsbVariables.SelectedIndex)
     End Sub
 
-    Private Sub btnLoadPredictions_Click(sender As Object, e As EventArgs) Handles btnLoadLocalErrorsPredictionModel.Click
+    Private Sub btnLoadLocalErrorsPredictionModel_Click(sender As Object, e As EventArgs) Handles btnLoadLocalErrorsPredictionModel.Click
         If lsbVariables.SelectedIndex <> -1 Then cbLocalErrorsPredictionModel.SelectedItem = cbLocalErrorsPredictionModel.Items(lsbVariables.SelectedIndex)
     End Sub
 

@@ -65,7 +65,7 @@ Public Class frmOverUnderEstimationDialog
             Me.cbLocalErrors.SelectedItem = Me.cbLocalErrors.Items(Me.lsbVariables.SelectedIndex)
         End If
     End Sub
-    Private Sub btnLoadPredictions_Click(sender As Object, e As EventArgs) Handles btnLoadOverUnderEstimation.Click
+    Private Sub btnLoadOverUnderEstimation_Click(sender As Object, e As EventArgs) Handles btnLoadOverUnderEstimation.Click
         If Me.lsbVariables.SelectedIndex = -1 Then
         Else
             Me.cbOverUnderEstimation.SelectedItem = Me.cbOverUnderEstimation.Items(Me.lsbVariables.SelectedIndex)

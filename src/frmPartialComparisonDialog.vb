@@ -19,7 +19,7 @@ Public Class frmPartialComparisonDialog
         Me.Close()
     End Sub
 
-    Private Sub btnIndicatorVariable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadIndicatorVariable.Click
+    Private Sub btnLoadIndicatorVariable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadIndicatorVariable.Click
         If lsbVariables.SelectedIndex <> -1 Then
             ' The list-box index is reused as a combo index. This holds only while every control
             ' lists the columns in the same order.
@@ -155,7 +155,7 @@ Public Class frmPartialComparisonDialog
     ''' <summary>
     ''' Both boxes are read-only, so these prompts on click or focus are the only way to fill them.
     ''' </summary>
-    Private Sub txtQuantile_Enter_MouseClick_(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPercentileValue.MouseClick, txtPercentileValue.Enter
+    Private Sub txtPercentileValue_Enter_MouseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPercentileValue.MouseClick, txtPercentileValue.Enter
 
         Dim NewValue = MinDecimal
 

@@ -197,7 +197,7 @@ Partial Public Class frmPermutation
     ''' Runs on every close request. While a test is running, only CloseWhatSoEver lets the form
     ''' close. Otherwise the request becomes a cancel request.
     ''' </summary>
-    Private Sub FormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub frmPermutation_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' When set, the form skips every prompt and the running-test check.
         If CloseWhatSoEver Then
             e.Cancel = False

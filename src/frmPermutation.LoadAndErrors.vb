@@ -12,7 +12,7 @@ Partial Public Class frmPermutation
 
 #Region "Initialization"
 
-    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPermutation_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             'Change language before doing anything
             Permutation_Language(Me)
@@ -88,7 +88,7 @@ Partial Public Class frmPermutation
     ''' One handler serves both adding and removing columns. Export stays available only while the
     ''' grid has at least one column.
     ''' </summary>
-    Private Sub dgvData_ColumnChanged_ColumnRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgvData.ColumnRemoved, dgvData.ColumnAdded
+    Private Sub dgvData_ColumnAdded_ColumnRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgvData.ColumnRemoved, dgvData.ColumnAdded
         If dgvData.ColumnCount > 0 Then
             mniExportDataset.Enabled = True
             mniExportData.Enabled = True
@@ -398,7 +398,7 @@ Partial Public Class frmPermutation
 
                         ' DatasetLength chooses between the two-dataset layout and the general
                         ' one.
-                        If DatasetLength = 2 Then : Controls2DBStatusNormal() : Else : ControlsManyDBStatusNormal() : End If
+                        If DatasetLength = 2 Then : ControlsTwoDatasetsStatusNormal() : Else : ControlsManyDatasetsStatusNormal() : End If
                     End If
                 End With
             Else

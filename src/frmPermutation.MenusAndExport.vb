@@ -6,7 +6,7 @@ Imports System.Text
 Partial Public Class frmPermutation
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtColumnRen_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles tstxtColumnRen.KeyUp, tstxtColumnRen.KeyDown
+    Private Sub tstxtColumnRen_KeyUp_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles tstxtColumnRen.KeyUp, tstxtColumnRen.KeyDown
 
         ' Under Mono this text box, inside a context menu, raises KeyDown but no KeyUp, so both are
         ' handled; the first Enter renames and empties the text, and a second does nothing.
@@ -172,7 +172,7 @@ Partial Public Class frmPermutation
     ''' <summary>
     ''' Index 3 belongs to the Graphs menu.
     ''' </summary>
-    Private Sub mniGraphs_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniGraphsMenu.MouseEnter
+    Private Sub mniGraphsMenu_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniGraphsMenu.MouseEnter
         If Not MenuMouseLeft(3) Then
             MenuMouseLeft(3) = True
             MenuColors(3) = mniGraphsMenu.ForeColor
@@ -180,7 +180,7 @@ Partial Public Class frmPermutation
         End If
     End Sub
 
-    Private Sub mniGraphs_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniGraphsMenu.MouseLeave
+    Private Sub mniGraphsMenu_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniGraphsMenu.MouseLeave
         If MenuMouseLeft(3) Then
             MenuMouseLeft(3) = False
             mniGraphsMenu.ForeColor = MenuColors(3)
@@ -193,7 +193,7 @@ Partial Public Class frmPermutation
     ''' <summary>
     ''' Enable controls when user puts data in the grid
     ''' </summary>
-    Private Sub Controls2DBStatusNormal()
+    Private Sub ControlsTwoDatasetsStatusNormal()
         mniPermutationDistribution.Enabled = True
 
         mniAOCRECCurve.Enabled = True
@@ -204,7 +204,7 @@ Partial Public Class frmPermutation
     ''' <summary>
     ''' Enable controls when user processes more than one dataset
     ''' </summary>
-    Private Sub ControlsManyDBStatusNormal()
+    Private Sub ControlsManyDatasetsStatusNormal()
 
         mniAOCRECCurve.Enabled = True
         mniRecCurve.Enabled = True
@@ -502,7 +502,7 @@ Partial Public Class frmPermutation
 
 #Region "DatasetMenu"
 
-    Private Sub mniNewDatasetMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniNewDataset.Click
+    Private Sub mniNewDataset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniNewDataset.Click
         Dim frmNewDS As New frmNewDataset
 
         ' The dialog gets this form as PermutationForm and is shown modally, so this window waits

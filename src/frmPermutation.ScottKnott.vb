@@ -236,7 +236,7 @@ Partial Public Class frmPermutation
                 ' ToString for the table.
                 Dim strVariateCategoryNames() As Double = {}
 
-                Dim columnList As List(Of Double) = R_Func_FactorsAffectingCost(LocalErrorArray, VariateArray, _
+                Dim columnList As List(Of Double) = R_Func_ScottKnottFactorAffectingCost(LocalErrorArray, VariateArray, _
                                                                                     i_BlomTransform, d_AlphaLevel, _
                                                                             dXBarSK, strVariateCategoryNames)
 

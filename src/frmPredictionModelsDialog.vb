@@ -51,7 +51,7 @@ Public Class frmPredictionModelsDialog
 
     End Sub
 
-    Private Sub frmVariablesChoice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPredictionModelsDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         PredictionModelsDialog_Language(Me)
 
@@ -163,7 +163,7 @@ Public Class frmPredictionModelsDialog
 
     End Sub
 
-    Private Sub lblRepetition_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lblReplicates.SizeChanged
+    Private Sub lblReplicates_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lblReplicates.SizeChanged
         'lblReplacates is anchored to the left so, it will resize based on number of alphanumeric characters. 
         'The goal is to reposition txtRepetition to 16 pixels over the lblReplacates width, as the left side of txtRepetition.BorderStyle = none can not be centered with the left side of lblReplacates.
         txtRepetition.Location = New System.Drawing.Point(lblReplicates.Location.X + lblReplicates.Width + 16, txtRepetition.Location.Y)

@@ -13,7 +13,7 @@ Public Class frmSKFactorAffectingCostDialog
         Me.Close()
     End Sub
 
-    Private Sub frmFactorAffectingCost_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmSKFactorAffectingCostDialog_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Try
 
@@ -128,7 +128,7 @@ Public Class frmSKFactorAffectingCostDialog
 
     End Sub
 
-    Private Sub txtConfidenceLevel_Enter_MouseClick_(sender As Object, e As EventArgs) Handles txtConfidenceLevel.Enter, txtConfidenceLevel.MouseClick
+    Private Sub txtConfidenceLevel_Enter_MouseClick(sender As Object, e As EventArgs) Handles txtConfidenceLevel.Enter, txtConfidenceLevel.MouseClick
 
         Dim result As Decimal = MinDecimal
 

@@ -65,7 +65,7 @@ Public Class frmScottKnottDialog
         End If
     End Sub
 
-    Private Sub txtConfidenceLevel_Enter_MouseClick_(sender As Object, e As EventArgs) Handles txtConfidenceLevel.MouseClick, txtConfidenceLevel.Enter
+    Private Sub txtConfidenceLevel_Enter_MouseClick(sender As Object, e As EventArgs) Handles txtConfidenceLevel.MouseClick, txtConfidenceLevel.Enter
         Dim value As Decimal = MinDecimal
         ' The text box is read-only, so this prompt is the only way to set the level.
         Dim result As Boolean = TypeBox(strLanguage_ScottKnottDialog(11), value, "", 0.1D, 0.99D, 0, 0, True)
@@ -75,10 +75,10 @@ Public Class frmScottKnottDialog
     End Sub
 
     Private Sub btnLoadVariables_Click(sender As Object, e As EventArgs) Handles btnLoadVariables.Click
-        LoadVariablesToLsbPredictions()
+        LoadVariablesToLsbToVariables()
     End Sub
 
-    Private Sub LoadVariablesToLsbPredictions()
+    Private Sub LoadVariablesToLsbToVariables()
         If lsbFromVariables.SelectedIndices.Count > 0 Then
             ' The source list stays locked until Reset.
             Me.btnLoadVariables.Enabled = False

@@ -378,9 +378,9 @@ Module modChangeLanguage
     ''' ----------------------------------------------------------------------------------------------------
     ''' <summary> Help form new language </summary>
     ''' ----------------------------------------------------------------------------------------------------
-    Public Sub frmHelp_Language(ByVal frm As frmHelp)
+    Public Sub Help_Language(ByVal frm As frmHelp)
         With frm
-            Dim strLanguage As String() = ReadFile(strLanguageFolders & CurrentLanguage & "\" & .Name & ".lng", .strLanguage_frmHelp, "ReadToEnd", False, 1)
+            Dim strLanguage As String() = ReadFile(strLanguageFolders & CurrentLanguage & "\" & .Name & ".lng", .strLanguage_Help, "ReadToEnd", False, 1)
             On Error Resume Next
             .Text = strLanguage(1)
             .btnClose.Text = strLanguage(2)

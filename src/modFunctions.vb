@@ -1119,10 +1119,10 @@ Module modFunctions
     ''' The result order is pValueFactor, EtaSquaredFactor, pValueShapiro. LevelOfFactor and
     ''' ClustersOfFactor come back as whole vectors.
     ''' </summary>
-    Function R_Func_FactorsAffectingCost(ByVal ArErrors() As Double, ByVal ArFactor() As Double, ByVal intBoolTransformation As Int32, ByVal ConfidenceLevel As Double, _
+    Function R_Func_ScottKnottFactorAffectingCost(ByVal ArErrors() As Double, ByVal ArFactor() As Double, ByVal intBoolTransformation As Int32, ByVal ConfidenceLevel As Double, _
                                ByRef LevelOfFactor() As Double, ByRef ClustersOfFactor() As Double) As List(Of Double)
 
-        R_Func_FactorsAffectingCost = New List(Of Double)
+        R_Func_ScottKnottFactorAffectingCost = New List(Of Double)
 
         DownloadRLibraries({"laercio", "lsr"}, False)
 
@@ -1137,9 +1137,9 @@ Module modFunctions
                  strFunctions & "Factor affecting cost with Scott Knott Algorithm\[Function Main] ScottKnott test for factor.R", _
                  strFunctions & "Factor affecting cost with Scott Knott Algorithm\[Output Results] Results of ScottKnott Algorithm for Factor.R"})
 
-        R_Func_FactorsAffectingCost.Add(Rdo.GetSymbol("pValueFactor").AsNumeric.FirstOrDefault)
-        R_Func_FactorsAffectingCost.Add(Rdo.GetSymbol("EtaSquaredFactor").AsNumeric.FirstOrDefault)
-        R_Func_FactorsAffectingCost.Add(Rdo.GetSymbol("pValueShapiro").AsNumeric.FirstOrDefault)
+        R_Func_ScottKnottFactorAffectingCost.Add(Rdo.GetSymbol("pValueFactor").AsNumeric.FirstOrDefault)
+        R_Func_ScottKnottFactorAffectingCost.Add(Rdo.GetSymbol("EtaSquaredFactor").AsNumeric.FirstOrDefault)
+        R_Func_ScottKnottFactorAffectingCost.Add(Rdo.GetSymbol("pValueShapiro").AsNumeric.FirstOrDefault)
 
 
         'Get the variables
