@@ -61,7 +61,7 @@ Public Class frmBootstrapDialog
                     frm.PermutationState = 6
 
                     ' Start time for the elapsed-time line written at the end.
-                    Dim stpWatch As DateTime = My.Computer.Clock.LocalTime
+                    Dim StartTime As DateTime = My.Computer.Clock.LocalTime
 
                     '--- Clean the OutPut for add new outputs ---
                     frm.rtbOutput.Clear()
@@ -122,7 +122,7 @@ Public Class frmBootstrapDialog
                     rText += vbNewLine & frm.strLanguage_Permutation(34) & Math.Round(x_BoC, MaxRoundNum) & vbNewLine
 
                     'Write the time when is done the computation
-                    rText += vbNewLine & GetTimeDifference(stpWatch, My.Computer.Clock.LocalTime, "Default")
+                    rText += vbNewLine & GetTimeDifference(StartTime, My.Computer.Clock.LocalTime, "Default")
 
                     'Send the text to the console
                     frm.rtbOutput.Text = ""

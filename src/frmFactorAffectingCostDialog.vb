@@ -65,10 +65,10 @@ Public Class frmFactorAffectingCostDialog
 
                         ' The combo index is used as a column index into dtVariables, which
                         ' assumes its columns line up with the grid headers.
-                        Dim Predictions() As String = GetColumnAsStringArray(frm.dtVariables, cbLocalErrors.SelectedIndex, Nothing, False, True)
+                        Dim LocalErrors() As String = GetColumnAsStringArray(frm.dtVariables, cbLocalErrors.SelectedIndex, Nothing, False, True)
                         Dim Factor() As String = GetColumnAsStringArray(frm.dtVariables, cbFactor.SelectedIndex, Nothing, False, True)
 
-                        If isNumericArray(Predictions) = True Then
+                        If isNumericArray(LocalErrors) = True Then
                             If isNumericArray(Factor) = True Then
                                 Me.DialogResult = Windows.Forms.DialogResult.OK
                             Else

@@ -53,9 +53,9 @@ Public Class frmLocalErrorsDialog
     ''' </summary>
     Private Sub chkExportToFile_SizeChanged(sender As Object, e As EventArgs) Handles chkExportToFile.SizeChanged
         If gbOptions.Visible Then
-            Dim dblFormWidth As Integer = 2 * gbOptions.Location.X + chkExportToFile.Location.X + chkExportToFile.Width + chkAppendToDatagrid.Location.X
-            If dblFormWidth > Me.Width Then
-                Me.Width = dblFormWidth
+            Dim intFormWidth As Integer = 2 * gbOptions.Location.X + chkExportToFile.Location.X + chkExportToFile.Width + chkAppendToDatagrid.Location.X
+            If intFormWidth > Me.Width Then
+                Me.Width = intFormWidth
             End If
         End If
     End Sub
@@ -166,8 +166,8 @@ Public Class frmLocalErrorsDialog
                             ' and error paths leave as FullColumnSelect.
                             If Not Me.frm Is Nothing Then
                                 frm.dgvData.ClearSelection()
-                                For Each lstPredictionIndex In Me.lstPredictionIndexes
-                                    frm.dgvData.Columns(lstPredictionIndex).Selected = True
+                                For Each intPredictionIndex In Me.lstPredictionIndexes
+                                    frm.dgvData.Columns(intPredictionIndex).Selected = True
                                 Next
                             End If
                             Dim selectedActual As New List(Of Double)

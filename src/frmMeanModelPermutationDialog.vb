@@ -69,8 +69,8 @@ Public Class frmMeanModelPermutationDialog
                         ' The combo index is used as the column index of frm.dtVariables, so its
                         ' columns must keep the order of dgvData's headers.
                         Dim LocalErrorsOfUnivariateModel() As String = GetColumnAsStringArray(frm.dtVariables, cbLocalErrorsMeanModel.SelectedIndex, Nothing, False, True)
-                        Dim PredictionsOfUnivariateModel() As String = GetColumnAsStringArray(frm.dtVariables, cbLocalErrorsPredictionModel.SelectedIndex, Nothing, False, True)
-                        If isNumericArray(PredictionsOfUnivariateModel) = True Then
+                        Dim LocalErrorsOfPredictionModel() As String = GetColumnAsStringArray(frm.dtVariables, cbLocalErrorsPredictionModel.SelectedIndex, Nothing, False, True)
+                        If isNumericArray(LocalErrorsOfPredictionModel) = True Then
                             If isNumericArray(LocalErrorsOfUnivariateModel) = True Then
                                 ' Only this branch sets OK, and btnOK has no DialogResult of its
                                 ' own, so any failed check leaves the dialog open.
@@ -102,10 +102,10 @@ Public Class frmMeanModelPermutationDialog
     ''' The box is read-only, so this prompt is the only way to enter the count.
     ''' </summary>
     Private Sub txtReplicates_Enter_Click(sender As Object, e As EventArgs) Handles txtReplicates.Enter, txtReplicates.Click
-        Dim tmpListAttributes As Decimal = -1
-        If TypeBox(strLanguage_MeanModelPermutationDialog(13), tmpListAttributes, "", 99, 99999, 0, 0, True) = True Then
+        Dim decReplicates As Decimal = -1
+        If TypeBox(strLanguage_MeanModelPermutationDialog(13), decReplicates, "", 99, 99999, 0, 0, True) = True Then
             ' CInt rounds half to even, so 2.5 becomes 2.
-            txtReplicates.Text = CInt(tmpListAttributes).ToString()
+            txtReplicates.Text = CInt(decReplicates).ToString()
         End If
     End Sub
 End Class

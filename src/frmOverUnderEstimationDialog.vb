@@ -84,12 +84,12 @@ Public Class frmOverUnderEstimationDialog
                     If Not Me.txtReplicates.Text = "" Then
                         ' The combo index is used directly as the column index, so dtVariables
                         ' must keep the same column order as dgvData.
-                        Dim arr1() As String = GetColumnAsStringArray(Me.frm.dtVariables, Me.cbLocalErrors.SelectedIndex, Nothing, False, True)
-                        Dim arr2() As String = GetColumnAsStringArray(Me.frm.dtVariables, Me.cbOverUnderEstimation.SelectedIndex, Nothing, False, True)
+                        Dim LocalErrorsArray() As String = GetColumnAsStringArray(Me.frm.dtVariables, Me.cbLocalErrors.SelectedIndex, Nothing, False, True)
+                        Dim OverUnderEstimationArray() As String = GetColumnAsStringArray(Me.frm.dtVariables, Me.cbOverUnderEstimation.SelectedIndex, Nothing, False, True)
 
                         'Test the arrays for numeric
-                        If isNumericArray(arr1) Then
-                            If isNumericBoolean(arr2) Then
+                        If isNumericArray(LocalErrorsArray) Then
+                            If isNumericBoolean(OverUnderEstimationArray) Then
                                 Me.DialogResult = DialogResult.OK
                             Else
                                 MsgBox(strLanguage_OverUnderEstimationDialog(7), MsgBoxStyle.Exclamation)
@@ -116,10 +116,10 @@ Public Class frmOverUnderEstimationDialog
     End Sub
 
     Private Sub txtReplicates_Enter_Click(sender As Object, e As EventArgs) Handles txtReplicates.Enter, txtReplicates.Click
-        Dim min As Decimal = -1
-        If TypeBox(strLanguage_OverUnderEstimationDialog(13), min, "", 99, 99999, 0, 0, True) Then
+        Dim decReplicates As Decimal = -1
+        If TypeBox(strLanguage_OverUnderEstimationDialog(13), decReplicates, "", 99, 99999, 0, 0, True) Then
             ' Convert.ToInt32 rounds a Decimal to the nearest even integer, so 100.5 becomes 100.
-            Me.txtReplicates.Text = Convert.ToInt32(min).ToString
+            Me.txtReplicates.Text = Convert.ToInt32(decReplicates).ToString
         End If
     End Sub
 

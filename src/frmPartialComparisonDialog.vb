@@ -64,23 +64,23 @@ Public Class frmPartialComparisonDialog
 
             ' Each combo box gets its own copy of the names. Binding several controls to one list
             ' would share a currency manager, so choosing in one control would move the others.
-            Dim str1(0 To ColumnNames.Count - 1) As String
-            ColumnNames.CopyTo(str1)
-            Me.cbIndicatorVariable.DataSource = str1
+            Dim IndicatorVariableNames(0 To ColumnNames.Count - 1) As String
+            ColumnNames.CopyTo(IndicatorVariableNames)
+            Me.cbIndicatorVariable.DataSource = IndicatorVariableNames
             ' Clearing the selection and the text means OK cannot pass until a column is chosen.
             Me.cbIndicatorVariable.SelectedIndex = -1
             Me.cbIndicatorVariable.Text = ""
 
-            Dim str2(0 To ColumnNames.Count - 1) As String
-            ColumnNames.CopyTo(str2)
-            Me.cbLocalErrors1.DataSource = str2
+            Dim LocalErrors1Names(0 To ColumnNames.Count - 1) As String
+            ColumnNames.CopyTo(LocalErrors1Names)
+            Me.cbLocalErrors1.DataSource = LocalErrors1Names
             Me.cbLocalErrors1.SelectedIndex = -1
             Me.cbLocalErrors1.Text = ""
 
 
-            Dim str3(0 To ColumnNames.Count - 1) As String
-            ColumnNames.CopyTo(str3)
-            Me.cbLocalErrors2.DataSource = str3
+            Dim LocalErrors2Names(0 To ColumnNames.Count - 1) As String
+            ColumnNames.CopyTo(LocalErrors2Names)
+            Me.cbLocalErrors2.DataSource = LocalErrors2Names
             Me.cbLocalErrors2.SelectedIndex = -1
             Me.cbLocalErrors2.Text = ""
 

@@ -3,9 +3,6 @@ Imports Microsoft.WindowsAPICodePack.Taskbar
 Partial Public Class frmPermutation
     Inherits System.Windows.Forms.Form
 
-#Region "Language"
-#End Region
-
 #Region "Cross-Thread Invoker Delegates"
     Private Delegate Sub SetWorkspaceTextCallback(ByVal Value As String)
     Private Delegate Sub SetOutputTextCallback(ByVal Value As String)
@@ -167,17 +164,17 @@ Partial Public Class frmPermutation
         End If
     End Sub
 
-    Public Sub SetPBOverallValue(ByVal SpecialValue As Integer)
+    Public Sub SetPBOverallValue(ByVal Value As Integer)
         If Me.pbOverall.InvokeRequired Or Me.lblPBOverall.InvokeRequired Then
             Dim d As New SetPBOverallValueCallback(AddressOf SetPBOverallValue)
-            Me.Invoke(d, New Object() {SpecialValue})
+            Me.Invoke(d, New Object() {Value})
         Else
             ' Same rules as SetPBPermutationValue, except that this bar always updates the
             ' taskbar, whatever DatasetLength is.
-            If SpecialValue <= pbOverall.Maximum Then
+            If Value <= pbOverall.Maximum Then
                 Me.pbOverall.Style = ProgressBarStyle.Blocks
-                Me.pbOverall.Value = SpecialValue
-                Me.lblPBOverall.Text = SpecialValue & " %"
+                Me.pbOverall.Value = Value
+                Me.lblPBOverall.Text = Value & " %"
                 If TaskbarManager.IsPlatformSupported Then
                     TaskbarManager.Instance.SetProgressState(TaskbarProgressBarState.Normal)
                     TaskbarManager.Instance.SetProgressValue(Me.pbOverall.Value, Me.pbOverall.Maximum)

@@ -4,12 +4,6 @@ Imports Microsoft.WindowsAPICodePack
 Partial Public Class frmPermutation
     Inherits System.Windows.Forms.Form
 
-#Region "Variables declarations"
-#End Region
-
-#Region "Controls"
-#End Region
-
 #Region "Initialization"
 
     Private Sub frmPermutation_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -55,11 +49,11 @@ Partial Public Class frmPermutation
                 'First of all, check Sub Main(String())
                 If Args.Length > 1 Then
                     Dim i As Integer
-                    Dim File As String
+                    Dim FilePath As String
                     For i = 1 To Args.Length - 1
-                        File = doProperFileName(doResolveWildNames(Args(i), False))
+                        FilePath = doProperFileName(doResolveWildNames(Args(i), False))
 
-                        If IO.File.Exists(File) Then Importation_Wizard_To_DGV(File, dgvData, "All Files|*.*|RecC Data File|*.RecC;*.txt|Comma Separated Values|*.csv|Excel < 2007|*.xls|Excel >= 2007|*.xlsx")
+                        If IO.File.Exists(FilePath) Then Importation_Wizard_To_DGV(FilePath, dgvData, "All Files|*.*|RecC Data File|*.RecC;*.txt|Comma Separated Values|*.csv|Excel < 2007|*.xls|Excel >= 2007|*.xlsx")
                     Next
                 End If
 
@@ -238,15 +232,15 @@ Partial Public Class frmPermutation
                         MeanModelErrorArrayName = dgvData.Columns(.cbLocalErrorsPredictionModel.SelectedIndex).HeaderText
                         MeanModelPredictionArrayName = dgvData.Columns(.cbLocalErrorsMeanModel.SelectedIndex).HeaderText
 
-                        Dim ArrayPM As Integer = .cbLocalErrorsPredictionModel.SelectedIndex
-                        Dim ArrayMM As Integer = .cbLocalErrorsMeanModel.SelectedIndex
+                        Dim idxPredictionModel As Integer = .cbLocalErrorsPredictionModel.SelectedIndex
+                        Dim idxMeanModel As Integer = .cbLocalErrorsMeanModel.SelectedIndex
                         ' Non-numeric text in the replicates box throws here and is handled by the
                         ' catch below.
                         Dim T_Rep As Integer = CInt(.txtReplicates.Text)
                         ' Both columns are read through dtVariables by the same indexes, so the
                         ' grid and the table must keep the same column order.
-                        Dim ArErPM As Double() = GetColumnAsDoubleArray(dtVariables, ArrayPM, Nothing, False, True)
-                        Dim ArErMM As Double() = GetColumnAsDoubleArray(dtVariables, ArrayMM, Nothing, False, True)
+                        Dim ArErPM As Double() = GetColumnAsDoubleArray(dtVariables, idxPredictionModel, Nothing, False, True)
+                        Dim ArErMM As Double() = GetColumnAsDoubleArray(dtVariables, idxMeanModel, Nothing, False, True)
                         Dim BoxPlot As Double() = {}
 
                         ' The result list is read at indexes 0 to 7 below, so it must hold at

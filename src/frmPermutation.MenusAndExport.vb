@@ -467,7 +467,7 @@ Partial Public Class frmPermutation
     Private Sub mniEEverythingRTF_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniEEverythingRTF.Click
         Dim result As DialogResult
         Dim rtf As RichTextBox
-        Dim rtfFormating As RichTextBox
+        Dim rtfSeparator As RichTextBox
 
         sfdExport.FileName = ""
         sfdExport.InitialDirectory = strSaveDir
@@ -478,22 +478,22 @@ Partial Public Class frmPermutation
         result = sfdExport.ShowDialog()
         If result = Windows.Forms.DialogResult.OK Then
             rtf = New RichTextBox
-            rtfFormating = New RichTextBox
+            rtfSeparator = New RichTextBox
 
             ' The two line breaks are built in a scratch RichTextBox so they exist as RTF markup,
             ' because SelectedRtf takes RTF rather than plain text.
-            rtfFormating.Text = ControlChars.NewLine & ControlChars.NewLine
+            rtfSeparator.Text = ControlChars.NewLine & ControlChars.NewLine
             ' Copying Rtf, not Text, keeps the output's formatting in the combined file.
             rtf.Rtf = rtbOutput.Rtf
             ' An empty selection at the end makes the next SelectedRtf assignment append instead
             ' of replacing text. The result is output, then a blank line, then workspace.
             rtf.Select(rtf.TextLength, 0)
-            rtf.SelectedRtf = rtfFormating.Rtf
+            rtf.SelectedRtf = rtfSeparator.Rtf
             rtf.Select(rtf.TextLength, 0)
             rtf.SelectedRtf = rtbWorkspace.Rtf
 
             rtf.SaveFile(sfdExport.FileName)
-            rtf.Dispose() : rtfFormating.Dispose()
+            rtf.Dispose() : rtfSeparator.Dispose()
             MsgBox(strLanguage_Permutation(80) & RemMniHotLetter(mniExportEverything) & strLanguage_Permutation(81) & sfdExport.FileName)
         End If
     End Sub

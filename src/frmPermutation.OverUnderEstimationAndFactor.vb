@@ -52,28 +52,28 @@ Partial Public Class frmPermutation
                 ColouriseRTB(Me.rtbOutput, Me.strLanguage_Permutation(214).Replace("-", ""), FontStyle.Bold, OutputMainVariablesColours, Control.DefaultBackColor, 0, RegexOptions.None)
                 ColouriseRTB(Me.rtbOutput, Me.strLanguage_Permutation(215).Replace("-", ""), FontStyle.Bold, OutputMainVariablesColours, Control.DefaultBackColor, 0, RegexOptions.None)
                 Dim Start As Integer = -1
-                Dim FirstOrder As Integer = 0
+                Dim SearchFrom As Integer = 0
                 ColouriseRTB(Me.rtbOutput, Me.strLanguage_Permutation(123), FontStyle.Bold, OutputMainVariablesColours, Control.DefaultBackColor, 0, RegexOptions.None)
                 For s As Integer = 0 To TrianglePvalues.Length - 1
                     If TrianglePvalues(s) <= SignificanceLvl Then
                         ' Each significant p-value is searched for as its CStr text followed by
                         ' "*", so it is found only if the report wrote it in exactly that form. A
                         ' value not found leaves Start at -1 and is skipped without shading.
-                        Start = Me.rtbOutput.Find(CStr(TrianglePvalues(s)) & "*", FirstOrder, RichTextBoxFinds.None)
+                        Start = Me.rtbOutput.Find(CStr(TrianglePvalues(s)) & "*", SearchFrom, RichTextBoxFinds.None)
                         If Start <> -1 Then
-                            ' The search only moves forward from FirstOrder. Equal p-values
+                            ' The search only moves forward from SearchFrom. Equal p-values
                             ' therefore shade successive occurrences rather than the first one
                             ' again. TrianglePvalues must follow the order of the report text, or
                             ' a value lying before the cursor is missed.
-                            FirstOrder = Start
+                            SearchFrom = Start
                             ' A second search finds the "*" itself, so only the star marker is
                             ' shaded yellow, not the number.
-                            Start = Me.rtbOutput.Find("*", FirstOrder, RichTextBoxFinds.None)
+                            Start = Me.rtbOutput.Find("*", SearchFrom, RichTextBoxFinds.None)
                             Me.rtbOutput.SelectionStart = Start
                             Me.rtbOutput.SelectionBackColor = Color.Yellow
 
                             ' The next search starts just past this star.
-                            FirstOrder = Start + 1
+                            SearchFrom = Start + 1
                         End If
                     End If
                 Next
@@ -108,8 +108,8 @@ Partial Public Class frmPermutation
                 Dim tmStartingTime As Date = My.Computer.Clock.LocalTime
 
                 'Open the dialog
-                Dim frmError As New frmOverUnderEstimationDialog
-                With frmError
+                Dim frmOverUnderDialog As New frmOverUnderEstimationDialog
+                With frmOverUnderDialog
                     .Text = RemMniHotLetter(mniOverUnderEstimation)
                     .frm = Me
                     'Is the user going to proceed?
@@ -134,11 +134,11 @@ Partial Public Class frmPermutation
                         ' Non-numeric replicate text makes CInt throw. The Catch below then
                         ' re-enables the menu and data group.
                         Dim intReplicates As Integer = CInt(.txtReplicates.Text)
-                        Dim dblOverUnderEstimationArray() As Double = GetColumnAsDoubleArray(Me.dtVariables, SelectedLocalError, Nothing, False, True)
-                        Dim dblResultsObjectArray() As Double = GetColumnAsDoubleArray(Me.dtVariables, SelectedOverUnEstimation, Nothing, False, True)
+                        Dim dblErrorArray() As Double = GetColumnAsDoubleArray(Me.dtVariables, SelectedLocalError, Nothing, False, True)
+                        Dim dblIndicatorArray() As Double = GetColumnAsDoubleArray(Me.dtVariables, SelectedOverUnEstimation, Nothing, False, True)
 
-                        Dim members() As Double = {}
-                        Dim lResults As Generic.List(Of Double) = R_Func_EstimationOfOverUnderEstimation(dblOverUnderEstimationArray, dblResultsObjectArray, intReplicates, members)
+                        Dim dblMaximumVerticalDeviations() As Double = {}
+                        Dim lResults As Generic.List(Of Double) = R_Func_EstimationOfOverUnderEstimation(dblErrorArray, dblIndicatorArray, intReplicates, dblMaximumVerticalDeviations)
 
                         Dim sb As New System.Text.StringBuilder
                         sb.AppendLine(strLanguage_Permutation(216))
@@ -172,7 +172,7 @@ Partial Public Class frmPermutation
                         Dim sb2 As New System.Text.StringBuilder
                         sb2.AppendLine(strLanguage_Permutation(67))
                         sb2.AppendLine()
-                        sb2.AppendLine(ArrayBox(True, members, vbTab))
+                        sb2.AppendLine(ArrayBox(True, dblMaximumVerticalDeviations, vbTab))
                         rtbWorkspace.Text = ""
                         rtbWorkspace.Text = sb2.ToString
 
@@ -207,12 +207,12 @@ Partial Public Class frmPermutation
             MsgBox(strLanguage_Permutation(17).Replace("{PermutationTest}", RemMniHotLetter(mniOverUnderEstimation)), MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        Dim [in], out As Decimal
+        Dim xLimBegin, xLimEnd As Decimal
         ' TypeBox returning False ends the handler without drawing.
-        If TypeBox(strLanguage_Permutation(118), [in], out, False, RemMniHotLetter(mniOverUnderEstimation), -1, -1, 0, 0, True) = False Then Exit Sub
+        If TypeBox(strLanguage_Permutation(118), xLimBegin, xLimEnd, False, RemMniHotLetter(mniOverUnderEstimation), -1, -1, 0, 0, True) = False Then Exit Sub
         ' Passes the error column name stored by the last successful run, so the curves use that
         ' same column.
-        Call R_Sub_GraphOverUnderEstimationRecCurves(OverUnderEstErrorArrayName, [in].ToString, out.ToString)
+        Call R_Sub_GraphOverUnderEstimationRecCurves(OverUnderEstErrorArrayName, xLimBegin.ToString, xLimEnd.ToString)
     End Sub
 
     Private Sub mniOverUnderEstimationPermutationDistr_Click(sender As Object, e As EventArgs) Handles mniOverUnderEstimationPermutationDistr.Click
@@ -356,18 +356,18 @@ Partial Public Class frmPermutation
             Exit Sub
         End If
 
-        Dim [in], out As Decimal
+        Dim xLimBegin, xLimEnd As Decimal
         ' Both limits start at 0 before the user is asked for them.
-        [in] = 0
-        out = 0
-        If TypeBox(strLanguage_Permutation(118), [in], out, False, RemMniHotLetter(mniFactorsAffectingCost), -1, -1, 0, 0, True) = False Then Exit Sub
+        xLimBegin = 0
+        xLimEnd = 0
+        If TypeBox(strLanguage_Permutation(118), xLimBegin, xLimEnd, False, RemMniHotLetter(mniFactorsAffectingCost), -1, -1, 0, 0, True) = False Then Exit Sub
 
         ' The placeholders in the script are replaced with the stored error column name and the
         ' two limits.
         RSource(strFunctions & "Factor affecting Cost (Two levels)\[Graph] REC curves for Factor (Two Levels).R", -1, _
                         {"{ArErrorsName}", FactorAffectingCostErrorsName, _
-                        "{xLimBegin}", [in].ToString, _
-                        "{xLimEnd}", out.ToString}, True)
+                        "{xLimBegin}", xLimBegin.ToString, _
+                        "{xLimEnd}", xLimEnd.ToString}, True)
     End Sub
 
     ''' <summary>

@@ -5,15 +5,7 @@ Partial Public Class frmPermutation
     '*** General Permutation-related calls
     '******************************************
 
-#Region "Variables"
-
-#End Region
-
 #Region "Partial Comparison"
-
-#Region "Internal Variables"
-
-#End Region
 
 #Region "Partial Comparison Test"
 
@@ -62,19 +54,19 @@ Partial Public Class frmPermutation
                         Dim idxError1 As Integer = frmDialog.cbLocalErrors1.SelectedIndex
                         Dim idxError2 As Integer = frmDialog.cbLocalErrors2.SelectedIndex
 
-                        Dim arrX1 As Double() = GetColumnAsDoubleArray(dtVariables, frmDialog.cbIndicatorVariable.SelectedIndex)
+                        Dim arrIndicator As Double() = GetColumnAsDoubleArray(dtVariables, frmDialog.cbIndicatorVariable.SelectedIndex)
                         ' CDbl and CInt throw on text that is not a number. That exception ends
                         ' the run in the Catch below.
                         Dim Percentile As Double = CDbl(frmDialog.txtPercentileValue.Text)
 
                         ' These calls also receive the name fields, which the output header and
                         ' the later plots read.
-                        Dim arrError11 As Double() = GetColumnAsDoubleArray(dtVariables, idxError1, PartialComparisonError1Name)
-                        Dim arrError12 As Double() = GetColumnAsDoubleArray(dtVariables, idxError2, PartialComparisonError2Name)
+                        Dim arrError1 As Double() = GetColumnAsDoubleArray(dtVariables, idxError1, PartialComparisonError1Name)
+                        Dim arrError2 As Double() = GetColumnAsDoubleArray(dtVariables, idxError2, PartialComparisonError2Name)
 
                         Dim Replicates As Integer = CInt(frmDialog.txtReplicates.Text)
 
-                        Dim PartialComparisonWorkerResults As List(Of Double) = R_Func_PartialComparisonForSmallProjects(arrX1, Percentile, arrError11, arrError12, Replicates)
+                        Dim PartialComparisonWorkerResults As List(Of Double) = R_Func_PartialComparisonForSmallProjects(arrIndicator, Percentile, arrError1, arrError2, Replicates)
 
                         Dim s1 As New Text.StringBuilder
                         s1.AppendLine(strLanguage_Permutation(222)) 'Results
@@ -170,15 +162,15 @@ Partial Public Class frmPermutation
                         Dim idxError1 As Integer = frmDialog.cbLocalErrors1.SelectedIndex
                         Dim idxError2 As Integer = frmDialog.cbLocalErrors2.SelectedIndex
 
-                        Dim arrX1 As Double() = GetColumnAsDoubleArray(dtVariables, frmDialog.cbIndicatorVariable.SelectedIndex)
+                        Dim arrIndicator As Double() = GetColumnAsDoubleArray(dtVariables, frmDialog.cbIndicatorVariable.SelectedIndex)
                         Dim Percentile As Double = CDbl(frmDialog.txtPercentileValue.Text)
 
-                        Dim arrError11 As Double() = GetColumnAsDoubleArray(dtVariables, idxError1, PartialComparisonError1Name)
-                        Dim arrError12 As Double() = GetColumnAsDoubleArray(dtVariables, idxError2, PartialComparisonError2Name)
+                        Dim arrError1 As Double() = GetColumnAsDoubleArray(dtVariables, idxError1, PartialComparisonError1Name)
+                        Dim arrError2 As Double() = GetColumnAsDoubleArray(dtVariables, idxError2, PartialComparisonError2Name)
 
                         Dim Replicates As Integer = CInt(frmDialog.txtReplicates.Text)
 
-                        Dim PartialComparisonWorkerResults As List(Of Double) = R_Func_PartialComparisonForHighProjects(arrX1, Percentile, arrError11, arrError12, Replicates)
+                        Dim PartialComparisonWorkerResults As List(Of Double) = R_Func_PartialComparisonForHighProjects(arrIndicator, Percentile, arrError1, arrError2, Replicates)
 
                         Dim s1 As New Text.StringBuilder
                         s1.AppendLine(strLanguage_Permutation(222)) 'Results
@@ -273,19 +265,19 @@ Partial Public Class frmPermutation
         If PermutationState = 5 OrElse PermutationState = 6 Then
             Try
 
-                Dim ColourMethod As String = ""
+                Dim xLabelText As String = ""
                 ' A False result from TypeBox stops the handler without plotting.
-                If TypeBox(strLanguage_Permutation(147), ColourMethod, False, RemMniHotLetter(mniPartialComparison)) = False Then Exit Sub
+                If TypeBox(strLanguage_Permutation(147), xLabelText, False, RemMniHotLetter(mniPartialComparison)) = False Then Exit Sub
 
-                Dim MaxRange As Decimal
-                If TypeBox(strLanguage_Permutation(146), MaxRange, RemMniHotLetter(mniPartialComparison)) = False Then Exit Sub
+                Dim xLimEnd As Decimal
+                If TypeBox(strLanguage_Permutation(146), xLimEnd, RemMniHotLetter(mniPartialComparison)) = False Then Exit Sub
 
                 ' The stored state decides which R routine draws the curves. Each routine receives
                 ' the error names kept from that run.
                 If PermutationState = 5 Then
-                    R_Sub_PartialComparisonPartialRECCurvesSmallProject(ColourMethod, MaxRange.ToString, PartialComparisonError1Name, PartialComparisonError2Name)
+                    R_Sub_PartialComparisonPartialRECCurvesSmallProject(xLabelText, xLimEnd.ToString, PartialComparisonError1Name, PartialComparisonError2Name)
                 ElseIf PermutationState = 6 Then
-                    R_Sub_PartialComparisonPartialRECCurvesHighProject(ColourMethod, MaxRange.ToString, PartialComparisonError1Name, PartialComparisonError2Name)
+                    R_Sub_PartialComparisonPartialRECCurvesHighProject(xLabelText, xLimEnd.ToString, PartialComparisonError1Name, PartialComparisonError2Name)
                 End If
 
             Catch ex As Exception
@@ -365,10 +357,6 @@ Partial Public Class frmPermutation
 
 #Region "Bootstrap Confidence Intervals"
 
-#Region "Internal Variables"
-
-#End Region
-
 #Region "Bootstrap Confidence Intervals Test"
 
     Private Sub mniBootstrapConfidenceIntervals_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniBootstrapConfidenceIntervals.Click
@@ -417,16 +405,16 @@ Partial Public Class frmPermutation
         If PermutationState = 7 Then
 
             ' Both bounds start at -1 and are filled in by TypeBox.
-            Dim MaxAbsError As Decimal = Decimal.MinusOne
-            Dim MinAbsError As Decimal = Decimal.MinusOne
+            Dim xLimBegin As Decimal = Decimal.MinusOne
+            Dim xLimEnd As Decimal = Decimal.MinusOne
 
-            Dim ColourMethod As String = ""
-            If TypeBox(strLanguage_Permutation(147), ColourMethod, False, RemMniHotLetter(mniBootstrapConfidenceIntervals)) = False Then Exit Sub
-            If TypeBox(strLanguage_Permutation(97), MaxAbsError, MinAbsError, False, RemMniHotLetter(mniBootstrapConfidenceIntervals)) = False Then Exit Sub
+            Dim xLabelText As String = ""
+            If TypeBox(strLanguage_Permutation(147), xLabelText, False, RemMniHotLetter(mniBootstrapConfidenceIntervals)) = False Then Exit Sub
+            If TypeBox(strLanguage_Permutation(97), xLimBegin, xLimEnd, False, RemMniHotLetter(mniBootstrapConfidenceIntervals)) = False Then Exit Sub
 
             ' CInt rounds a Decimal to the nearest integer, taking the even one on a tie. For
             ' example, 2.5 becomes 2, 3.5 becomes 4, and -1 stays -1.
-            R_Sub_RecBootstrapConfidenceIntervals(ConfidenceLevel, CInt(MaxAbsError), CInt(MinAbsError), ColourMethod)
+            R_Sub_RecBootstrapConfidenceIntervals(ConfidenceLevel, CInt(xLimBegin), CInt(xLimEnd), xLabelText)
 
         Else
             MsgBox(strLanguage_Permutation(17).Replace("{PermutationTest}", RemMniHotLetter(mniBootstrapConfidenceIntervals)), MsgBoxStyle.Exclamation)
@@ -461,26 +449,26 @@ Partial Public Class frmPermutation
 
 #End Region
 
-#Region "Bibliography"
+#Region "Scott-Knott"
 
     Private Sub mniScottKnott_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniScottKnott.Click
 
         ' The counter is 1 on the first caught failure, which is the only case that offers the
         ' library download.
-        Dim s As Integer = 0
+        Dim FailureCount As Integer = 0
 
 Retry:
         Try
             ScottKnottActualSub()
 
         Catch ex As Exception
-            s += 1
+            FailureCount += 1
             ' The form is re-enabled before the crash file and prompt, so a failure does not leave
             ' it locked.
             ReEnableForm()
             CreateCrashFile(ex)
-            If s = 1 Then
-                If MsgBox(strLanguage_Permutation(132) & Chr(13) & Chr(10) & strLanguage_Permutation(133) & Chr(13) & Chr(10) & strLanguage_Permutation(134), MsgBoxStyle.YesNoCancel) = MsgBoxResult.Yes Then
+            If FailureCount = 1 Then
+                If MsgBox(strLanguage_Permutation(132) & vbCrLf & strLanguage_Permutation(133) & vbCrLf & strLanguage_Permutation(134), MsgBoxStyle.YesNoCancel) = MsgBoxResult.Yes Then
                     ' After the R packages laercio and lsr are installed, the analysis runs once
                     ' more, and a second failure is caught here too.
                     DownloadRLibraries({"laercio", "lsr"})

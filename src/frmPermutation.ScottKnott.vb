@@ -43,28 +43,28 @@ Partial Public Class frmPermutation
             Dim i_BlomTransform As Integer = frmSKDialog.cbBlomTransformation.SelectedIndex - 1
             ' CDbl follows the current culture, so the decimal separator typed in the dialog must
             ' match the system setting.
-            Dim d_AlphaLevel As Double = CDbl(frmSKDialog.txtConfidenceLevel.Text)
+            Dim d_ConfidenceLevel As Double = CDbl(frmSKDialog.txtConfidenceLevel.Text)
             Dim SelectedIndexes As List(Of Integer) = frmSKDialog.lstSelectedColumnIndexes
 
-            Dim dXBarSK() As Double = {}
+            Dim dClusters() As Double = {}
             ' Both arrays start empty. The loop below reads them back after the call, index by
-            ' index, so the call must fill ScottKnottVariablesNames at least as long as dXBarSK.
+            ' index, so the call must fill ScottKnottVariablesNames at least as long as dClusters.
             ScottKnottVariablesNames = {}
 
             ' The report reads entries 0 to 4 of the returned list, so it must hold at least five
             ' values.
-            Dim columnList As List(Of Double) = R_Func_ScottKnott(dtVariables, SelectedIndexes, i_BlomTransform, _
-                                                                  d_AlphaLevel, dXBarSK, ScottKnottVariablesNames)
+            Dim lResults As List(Of Double) = R_Func_ScottKnott(dtVariables, SelectedIndexes, i_BlomTransform, _
+                                                                  d_ConfidenceLevel, dClusters, ScottKnottVariablesNames)
 
             Dim stbScottKnott As New System.Text.StringBuilder()
             stbScottKnott.AppendLine(strLanguage_Permutation(228))
             stbScottKnott.AppendLine(strLanguage_Permutation(229))
             stbScottKnott.AppendLine()
 
-            stbScottKnott.AppendLine(strLanguage_Permutation(135) & Math.Round(columnList(0), MaxRoundNum))
-            stbScottKnott.AppendLine(strLanguage_Permutation(136) & Math.Round(columnList(1), MaxRoundNum))
-            stbScottKnott.AppendLine(strLanguage_Permutation(137) & Math.Round(columnList(2), MaxRoundNum))
-            stbScottKnott.AppendLine(strLanguage_Permutation(138) & Math.Round(columnList(3), MaxRoundNum))
+            stbScottKnott.AppendLine(strLanguage_Permutation(135) & Math.Round(lResults(0), MaxRoundNum))
+            stbScottKnott.AppendLine(strLanguage_Permutation(136) & Math.Round(lResults(1), MaxRoundNum))
+            stbScottKnott.AppendLine(strLanguage_Permutation(137) & Math.Round(lResults(2), MaxRoundNum))
+            stbScottKnott.AppendLine(strLanguage_Permutation(138) & Math.Round(lResults(3), MaxRoundNum))
             stbScottKnott.AppendLine()
 
             stbScottKnott.AppendLine(strLanguage_Permutation(230))
@@ -88,18 +88,18 @@ Partial Public Class frmPermutation
 
             ' The index column is as wide as the digit count of the row count plus one for the
             ' ")". For example, 12 rows give width 3, which fits "11)".
-            stbScottKnott.AppendLine(SpaceAString("", dXBarSK.Length.ToString.Length + 1, "None") & " " & _
+            stbScottKnott.AppendLine(SpaceAString("", dClusters.Length.ToString.Length + 1, "None") & " " & _
                                     SpaceAString(strLanguage_Permutation(142), i_MaxSize, "Right") & " " & _
                                     SpaceAString(strLanguage_Permutation(143), i_MaxSize, "Right"))
 
-            For i As Integer = 0 To dXBarSK.Length - 1
-                stbScottKnott.AppendLine(SpaceAString(i & ")", dXBarSK.Length.ToString.Length + 1, "None") & " " & _
-                                    SpaceAString(dXBarSK(i).ToString, i_MaxSize, "Right") & " " & _
+            For i As Integer = 0 To dClusters.Length - 1
+                stbScottKnott.AppendLine(SpaceAString(i & ")", dClusters.Length.ToString.Length + 1, "None") & " " & _
+                                    SpaceAString(dClusters(i).ToString, i_MaxSize, "Right") & " " & _
                                     SpaceAString(ScottKnottVariablesNames(i), i_MaxSize, "Right"))
             Next
 
             ' The verdict compares with the significance level of the dialog's confidence level.
-            If columnList(4) < 1 - d_AlphaLevel Then
+            If lResults(4) < 1 - d_ConfidenceLevel Then
                 stbScottKnott.AppendLine(strLanguage_Permutation(144))
             Else
                 stbScottKnott.AppendLine(strLanguage_Permutation(145))
@@ -229,16 +229,15 @@ Partial Public Class frmPermutation
                 Dim VariateArray As Double() = GetColumnAsDoubleArray(dtVariables, frmSKDialog.cbFactorArray.SelectedIndex, Nothing, False, True)
                 ' As in the Scott-Knott run, the first combo entry maps to -1.
                 Dim i_BlomTransform As Integer = frmSKDialog.cbBlomTransformation.SelectedIndex - 1
-                Dim d_AlphaLevel As Double = CDbl(frmSKDialog.txtConfidenceLevel.Text)
+                Dim d_ConfidenceLevel As Double = CDbl(frmSKDialog.txtConfidenceLevel.Text)
 
-                Dim dXBarSK() As Double = {}
-                ' This array holds Double values despite its name; each one is turned to text with
-                ' ToString for the table.
-                Dim strVariateCategoryNames() As Double = {}
+                Dim dFactorLevels() As Double = {}
+                ' Each cluster is turned to text with ToString for the table.
+                Dim dFactorClusters() As Double = {}
 
-                Dim columnList As List(Of Double) = R_Func_ScottKnottFactorAffectingCost(LocalErrorArray, VariateArray, _
-                                                                                    i_BlomTransform, d_AlphaLevel, _
-                                                                            dXBarSK, strVariateCategoryNames)
+                Dim lResults As List(Of Double) = R_Func_ScottKnottFactorAffectingCost(LocalErrorArray, VariateArray, _
+                                                                                    i_BlomTransform, d_ConfidenceLevel, _
+                                                                            dFactorLevels, dFactorClusters)
 
                 Dim stbFactorsAffectingCost As New System.Text.StringBuilder()
                 stbFactorsAffectingCost.AppendLine(strLanguage_Permutation(231))
@@ -249,14 +248,14 @@ Partial Public Class frmPermutation
                 stbFactorsAffectingCost.AppendLine(strLanguage_Permutation(149))
                 stbFactorsAffectingCost.AppendLine()
 
-                stbFactorsAffectingCost.AppendLine(strLanguage_Permutation(150) & Math.Round(columnList(0), MaxRoundNum))
+                stbFactorsAffectingCost.AppendLine(strLanguage_Permutation(150) & Math.Round(lResults(0), MaxRoundNum))
                 stbFactorsAffectingCost.AppendLine()
 
                 stbFactorsAffectingCost.AppendLine(strLanguage_Permutation(233))
                 stbFactorsAffectingCost.AppendLine()
 
                 stbFactorsAffectingCost.AppendLine(strLanguage_Permutation(151))
-                stbFactorsAffectingCost.AppendLine(strLanguage_Permutation(152) & Math.Round(columnList(1), MaxRoundNum))
+                stbFactorsAffectingCost.AppendLine(strLanguage_Permutation(152) & Math.Round(lResults(1), MaxRoundNum))
                 stbFactorsAffectingCost.AppendLine()
 
                 stbFactorsAffectingCost.AppendLine(strLanguage_Permutation(153))
@@ -272,19 +271,19 @@ Partial Public Class frmPermutation
                     i_MaxSize = strLanguage_Permutation(157).Length
                 End If
 
-                stbFactorsAffectingCost.AppendLine(SpaceAString("", dXBarSK.Length.ToString.Length + 1, "None") & " " & _
+                stbFactorsAffectingCost.AppendLine(SpaceAString("", dFactorLevels.Length.ToString.Length + 1, "None") & " " & _
                                     SpaceAString(strLanguage_Permutation(156), i_MaxSize, "Right") & " " & _
                                     SpaceAString(strLanguage_Permutation(157), i_MaxSize, "Right"))
 
-                For i As Integer = 0 To dXBarSK.Length - 1
-                    stbFactorsAffectingCost.AppendLine(SpaceAString(i & ")", dXBarSK.Length.ToString.Length + 1, "None") & " " & _
-                                        SpaceAString(dXBarSK(i).ToString, i_MaxSize, "Right") & " " & _
-                                        SpaceAString(strVariateCategoryNames(i).ToString, i_MaxSize, "Right"))
+                For i As Integer = 0 To dFactorLevels.Length - 1
+                    stbFactorsAffectingCost.AppendLine(SpaceAString(i & ")", dFactorLevels.Length.ToString.Length + 1, "None") & " " & _
+                                        SpaceAString(dFactorLevels(i).ToString, i_MaxSize, "Right") & " " & _
+                                        SpaceAString(dFactorClusters(i).ToString, i_MaxSize, "Right"))
                 Next
 
                 ' The verdict again uses the dialog's significance level, here applied to the third
                 ' returned value.
-                If columnList(2) < 1 - d_AlphaLevel Then
+                If lResults(2) < 1 - d_ConfidenceLevel Then
                     stbFactorsAffectingCost.AppendLine(strLanguage_Permutation(154))
                 Else
                     stbFactorsAffectingCost.AppendLine(strLanguage_Permutation(155))

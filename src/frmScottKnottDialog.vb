@@ -38,9 +38,9 @@ Public Class frmScottKnottDialog
         lsbFromVariables.ClearSelected()
 
         ' Select all Variables selected by default
-        For Each unselect_index In IndexesToBeSelectedByDefault
+        For Each index In IndexesToBeSelectedByDefault
             ' Each index must be below dgvData's column count, or SetSelected throws.
-            lsbFromVariables.SetSelected(unselect_index, True)
+            lsbFromVariables.SetSelected(index, True)
         Next
     End Sub
 

@@ -206,6 +206,6 @@ Partial Class frmSuggestionAndComplaint
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Public strLanguage_SuggestionAndComplaint() As String
     Public lstType As New List(Of String)
-    Public lstFirstCategory As New List(Of String)
-    Public lstSecondCategory As New List(Of String)
+    Public lstSuggestionCategories As New List(Of String)
+    Public lstComplaintCategories As New List(Of String)
 End Class

@@ -8,13 +8,13 @@ Public Class frmSuggestionAndComplaint
         modSkin.frmSkin(Me, True, Nothing)
     End Sub
 
-    ''' <summary> Type 1 offers the first category list, type 2 the second; item 0 is the placeholder. </summary>
+    ''' <summary> Type 1 offers the suggestion categories, type 2 the complaint categories; item 0 is the placeholder. </summary>
     Private Sub cbType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbType.SelectedIndexChanged
         Select Case cbType.SelectedIndex
             Case 1
-                cbCategory.DataSource = lstFirstCategory
+                cbCategory.DataSource = lstSuggestionCategories
             Case 2
-                cbCategory.DataSource = lstSecondCategory
+                cbCategory.DataSource = lstComplaintCategories
             Case Else
                 cbCategory.DataSource = Nothing
         End Select

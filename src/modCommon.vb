@@ -190,11 +190,11 @@ Module modCommon
         dt.Columns.Clear()
         For c As Integer = 0 To Names.Count - 1
             Dim Cells() As String = Columns(c)
-            Dim isNumeric As Boolean = Cells.All(Function(v) v.Trim = "" OrElse Double.TryParse(v, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, Nothing))
-            Dim Column As DataColumn = dt.Columns.Add(CheckForDuplicateColumnNameOnDatatable(dt, If(Names(c).Trim = "", "Column" & (c + 1), Names(c).Trim), 1), If(isNumeric, GetType(Double), GetType(String)))
+            Dim isNumericColumn As Boolean = Cells.All(Function(v) v.Trim = "" OrElse Double.TryParse(v, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, Nothing))
+            Dim Column As DataColumn = dt.Columns.Add(CheckForDuplicateColumnNameOnDatatable(dt, If(Names(c).Trim = "", "Column" & (c + 1), Names(c).Trim), 1), If(isNumericColumn, GetType(Double), GetType(String)))
             For r As Integer = 0 To Cells.Length - 1
                 If r >= dt.Rows.Count Then dt.Rows.Add(dt.NewRow)
-                If Cells(r).Trim <> "" Then dt.Rows(r)(Column) = If(isNumeric, CObj(Double.Parse(Cells(r), Globalization.CultureInfo.InvariantCulture)), Cells(r))
+                If Cells(r).Trim <> "" Then dt.Rows(r)(Column) = If(isNumericColumn, CObj(Double.Parse(Cells(r), Globalization.CultureInfo.InvariantCulture)), Cells(r))
             Next
         Next
         BindTableToGrid(dgv, dt)

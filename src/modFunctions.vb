@@ -18,10 +18,10 @@ Module modFunctions
     Public isPermutating As Boolean = False
     Public isCancelledPermutation As Boolean = False
     ''' <summary>
-    ''' MODi is public so the current pass can be read while a run is going. After a full run, the
+    ''' PermutationPass is public so the current pass can be read while a run is going. After a full run, the
     ''' For loop leaves it at T_Repetition + 1.
     ''' </summary>
-    Public MODi As Integer = 0
+    Public PermutationPass As Integer = 0
 
     Private RandomNumber As Integer
     ''' <summary>
@@ -35,14 +35,14 @@ Module modFunctions
     ''' <summary>
     ''' This indexes ltyLine and is kept within 0 to 4 by wrapping at 5.
     ''' </summary>
-    Private ltyLineCount As Integer = 0
+    Private ltyLineIndex As Integer = 0
 
     ' Create a number correction for the values in order to be printed 
-    Private TextCorrection1 As Integer 'Number of decimal places a number would be corrected before be printed
-    Private TextCorrection2 As Integer 'Number of decimal places a number would be corrected before be printed
+    Private DecimalPlaces1 As Integer 'Number of decimal places a number would be corrected before be printed
+    Private DecimalPlaces2 As Integer 'Number of decimal places a number would be corrected before be printed
 
     ''' <summary>
-    ''' These scratch values, like TextCorrection1 and TextCorrection2, are module-level, so two
+    ''' These scratch values, like DecimalPlaces1 and DecimalPlaces2, are module-level, so two
     ''' permutation runs at the same time would overwrite each other.
     ''' </summary>
     Private CurrentValue1 As Double
@@ -52,19 +52,19 @@ Module modFunctions
     Public Sub RSource(ByVal FilePaths() As String, Optional ByVal CypherLevel As Int32 = -1, _
                        Optional ByVal lstReplace() As String = Nothing, _
                        Optional ByVal KillGraphsFirst As Boolean = False)
-        Dim tmpID As New System.Random   'Create an ID in order not to have collisions
+        Dim rndAuxiliarySuffix As New System.Random   'Create an ID in order not to have collisions
         ' The numeric suffix lets Clear_Aux_Files recognise leftovers named "AuxiliaryFile"
         ' followed by digits.
-        Dim strAuxiliary As String = strFunctions & "AuxiliaryFile" & tmpID.Next(0, MaxInteger)
-        Dim strArScript As New System.Text.StringBuilder
+        Dim strAuxiliary As String = strFunctions & "AuxiliaryFile" & rndAuxiliarySuffix.Next(0, MaxInteger)
+        Dim sbScript As New System.Text.StringBuilder
 
         ' graphics.off() closes every open R graphics device before the script runs.
         If KillGraphsFirst Then Rdo.Evaluate("graphics.off()")
 
         'With the cypher! It does not terminate
         For Each Str As String In FilePaths
-            strArScript.AppendLine(ReadFile(Str, "", "ReadToEnd", CypherLevel))
-            strArScript.AppendLine()
+            sbScript.AppendLine(ReadFile(Str, "", "ReadToEnd", CypherLevel))
+            sbScript.AppendLine()
         Next
 
         ' Replacements come as (search, replacement) pairs and are applied in order over the whole
@@ -72,12 +72,12 @@ Module modFunctions
         ' array must hold an even number of entries.
         If lstReplace IsNot Nothing AndAlso lstReplace.Length > 1 Then
             For i As Int32 = 0 To lstReplace.Count - 1 Step 2
-                strArScript.Replace(lstReplace(i), lstReplace(i + 1))
+                sbScript.Replace(lstReplace(i), lstReplace(i + 1))
             Next
         End If
 
         'Replace the backslashes in order to work properly as there is a parser facility
-        WriteText(strAuxiliary, strArScript.ToString, Encoding.Default, "Write", False, 1, False, 1)
+        WriteText(strAuxiliary, sbScript.ToString, Encoding.Default, "Write", False, 1, False, 1)
         ' Backslashes are doubled because the path goes inside an R string literal, where a single
         ' backslash starts an escape: C:\x\f becomes "C:\\x\\f".
         Rdo.Evaluate("source(""" & strAuxiliary.Replace("\", "\\") & """)")
@@ -91,8 +91,8 @@ Module modFunctions
                        Optional ByVal strArReplace() As String = Nothing, _
                        Optional ByVal KillGraphsFirst As Boolean = False)
         Dim strScript As String = ReadFile(FilePath, "", "ReadToEnd", CypherLevel)   'With the cypher! It does not terminate
-        Dim tmpID As New System.Random        'Create an ID in order not to have collisions
-        Dim strAuxiliary As String = strFunctions & "AuxiliaryFile" & tmpID.Next(0, MaxInteger)
+        Dim rndAuxiliarySuffix As New System.Random        'Create an ID in order not to have collisions
+        Dim strAuxiliary As String = strFunctions & "AuxiliaryFile" & rndAuxiliarySuffix.Next(0, MaxInteger)
 
         If KillGraphsFirst Then Rdo.Evaluate("graphics.off()")
 
@@ -388,7 +388,7 @@ Module modFunctions
     End Function
 
 #Region "Permutation of Errors"
-    Public Sub PairedSamplesPermutation(ByVal frm As frmPermutation, ByVal st As Int32, ByVal nd As Int32, ByRef f_DataSet()()() As Double, ByVal T_Repetition As Int32, _
+    Public Sub PairedSamplesPermutation(ByVal frm As frmPermutation, ByVal FirstSetIndex As Int32, ByVal SecondSetIndex As Int32, ByRef f_DataSet()()() As Double, ByVal T_Repetition As Int32, _
                                         ByVal n_NumberOfErrors As Int32, ByRef MaximumVerticalDeviation() As Double, _
                                         ByRef pValueRecNumerator As Double, ByVal MaxVerticalDevMainSample As Double, _
                                         ByRef txtf_Permuted As TextBox, ByRef strMaxVerticalDev As String, ByVal DatasetNames() As String, ByRef G_PermutationIndices(,) As Boolean)
@@ -407,25 +407,25 @@ Module modFunctions
         strMaxVerticalDev = ""
 
         'For each permutation (set to minimun 1000)
-        For MODi = 1 To T_Repetition
+        For PermutationPass = 1 To T_Repetition
             ' Cancellation is checked once per pass. On cancel the routine returns at once,
             ' leaving later slots unfilled and skipping the final trimming of the text box.
             If Not frm.bwPermutation.CancellationPending Then
                 ' Progress is the share of passes done, plus one. With T_Repetition = 1000 the
                 ' first pass gives CInt(2 / 1001 * 100) + 1 = 1 and the last gives 100 + 1 = 101,
                 ' so the setter receives values up to 101.
-                tmp = CInt(CDec((MODi + 1) / (T_Repetition + 1)) * 100) + 1
+                tmp = CInt(CDec((PermutationPass + 1) / (T_Repetition + 1)) * 100) + 1
                 frm.SetPBPermutationValue(tmp)
 
                 ReDim strAR(n_NumberOfErrors)
-                strAR(0) = vbTab & DatasetNames(st) & vbTab & vbTab & DatasetNames(nd)
+                strAR(0) = vbTab & DatasetNames(FirstSetIndex) & vbTab & vbTab & DatasetNames(SecondSetIndex)
 
                 ' Every pass restarts from fresh copies of the observed pair in f_DataSet(0).
                 ' Swaps therefore never accumulate across passes, and the observed errors stay
                 ' untouched. f_DataSet must already hold at least T_Repetition + 1 entries, each
                 ' with two inner arrays of n_NumberOfErrors values.
-                f_DataSet(MODi)(0) = CType(f_DataSet(0)(st).Clone, Double())
-                f_DataSet(MODi)(1) = CType(f_DataSet(0)(nd).Clone, Double())
+                f_DataSet(PermutationPass)(0) = CType(f_DataSet(0)(FirstSetIndex).Clone, Double())
+                f_DataSet(PermutationPass)(1) = CType(f_DataSet(0)(SecondSetIndex).Clone, Double())
 
                 For i As Int32 = 0 To n_NumberOfErrors - 1
                     ' Next(2) yields 0 or 1, so each pair is swapped independently with
@@ -433,16 +433,16 @@ Module modFunctions
                     RandomNumber = RandomClass.Next(2)
 
                     If RandomNumber = 0 Then
-                        G_PermutationIndices(i, MODi) = False
+                        G_PermutationIndices(i, PermutationPass) = False
                     Else
-                        G_PermutationIndices(i, MODi) = True
+                        G_PermutationIndices(i, PermutationPass) = True
 
-                        dblSwap = f_DataSet(MODi)(0)(i)
-                        f_DataSet(MODi)(0)(i) = f_DataSet(MODi)(1)(i)
-                        f_DataSet(MODi)(1)(i) = dblSwap
+                        dblSwap = f_DataSet(PermutationPass)(0)(i)
+                        f_DataSet(PermutationPass)(0)(i) = f_DataSet(PermutationPass)(1)(i)
+                        f_DataSet(PermutationPass)(1)(i) = dblSwap
                     End If
 
-                    CurrentValue1 = f_DataSet(MODi)(0)(i)
+                    CurrentValue1 = f_DataSet(PermutationPass)(0)(i)
                     ' The number of decimals is chosen so that the integer part (sign included)
                     ' plus the decimals makes 9 characters. For 12.3 the ceiling 13 has 2
                     ' characters, giving 7 decimals. For -4.2 the floor -5 also has 2 characters,
@@ -450,56 +450,56 @@ Module modFunctions
                     ' has 9 or more characters is printed with no decimals.
                     If CurrentValue1 > 0 Then
                         If Math.Ceiling(CurrentValue1).ToString.Length < SetValueLengthCorrection Then
-                            TextCorrection1 = SetValueLengthCorrection - (Math.Ceiling(CurrentValue1).ToString.Length)
+                            DecimalPlaces1 = SetValueLengthCorrection - (Math.Ceiling(CurrentValue1).ToString.Length)
                         Else
-                            TextCorrection1 = 0
+                            DecimalPlaces1 = 0
                         End If
                     Else
                         If Math.Floor(CurrentValue1).ToString.Length < SetValueLengthCorrection Then
-                            TextCorrection1 = SetValueLengthCorrection - (Math.Floor(CurrentValue1).ToString.Length)
+                            DecimalPlaces1 = SetValueLengthCorrection - (Math.Floor(CurrentValue1).ToString.Length)
                         Else
-                            TextCorrection1 = 0
+                            DecimalPlaces1 = 0
                         End If
                     End If
 
-                    CurrentValue2 = f_DataSet(MODi)(1)(i)
+                    CurrentValue2 = f_DataSet(PermutationPass)(1)(i)
                     ' This uses the same rule as the first value, applied to the second column.
                     If CurrentValue2 > 0 Then
                         If Math.Ceiling(CurrentValue2).ToString.Length < SetValueLengthCorrection Then
-                            TextCorrection2 = SetValueLengthCorrection - (Math.Ceiling(CurrentValue2).ToString.Length)
+                            DecimalPlaces2 = SetValueLengthCorrection - (Math.Ceiling(CurrentValue2).ToString.Length)
                         Else
-                            TextCorrection2 = 0
+                            DecimalPlaces2 = 0
                         End If
                     Else
                         If Math.Floor(CurrentValue2).ToString.Length < SetValueLengthCorrection Then
-                            TextCorrection2 = SetValueLengthCorrection - (Math.Floor(CurrentValue2).ToString.Length)
+                            DecimalPlaces2 = SetValueLengthCorrection - (Math.Floor(CurrentValue2).ToString.Length)
                         Else
-                            TextCorrection2 = 0
+                            DecimalPlaces2 = 0
                         End If
                     End If
 
                     'Transform to text for the displaying
-                    strAR(i + 1) = (i + 1) & ")" & vbTab & String.Format("{0:n" & TextCorrection1 & "}", CurrentValue1) & _
+                    strAR(i + 1) = (i + 1) & ")" & vbTab & String.Format("{0:n" & DecimalPlaces1 & "}", CurrentValue1) & _
                                    vbTab & _
-                                   String.Format("{0:n" & TextCorrection2 & "}", CurrentValue2)
+                                   String.Format("{0:n" & DecimalPlaces2 & "}", CurrentValue2)
                 Next
 
                 ' New R symbols are created for every pass and are not removed here, so a full run
                 ' leaves 2 × T_Repetition vectors in the R session.
-                Rdo.SetSymbol("Permutation" & MODi & "Set1", New RDotNet.NumericVector(Rdo, f_DataSet(MODi)(0)))
-                Rdo.SetSymbol("Permutation" & MODi & "Set2", New RDotNet.NumericVector(Rdo, f_DataSet(MODi)(1)))
+                Rdo.SetSymbol("Permutation" & PermutationPass & "Set1", New RDotNet.NumericVector(Rdo, f_DataSet(PermutationPass)(0)))
+                Rdo.SetSymbol("Permutation" & PermutationPass & "Set2", New RDotNet.NumericVector(Rdo, f_DataSet(PermutationPass)(1)))
 
                 ' The two-sample Kolmogorov-Smirnov statistic is the largest vertical gap between
                 ' the two empirical distribution functions. That is the maximum vertical deviation
                 ' between the two REC curves.
-                MaximumVerticalDeviation(MODi) = Rdo.Evaluate("ks.test(Permutation" & MODi & "Set1, Permutation" & MODi & _
+                MaximumVerticalDeviation(PermutationPass) = Rdo.Evaluate("ks.test(Permutation" & PermutationPass & "Set1, Permutation" & PermutationPass & _
                                                               "Set2)$statistic").AsNumeric.FirstOrDefault
-                strMaxVerticalDev = strMaxVerticalDev & "  " & MaximumVerticalDeviation(MODi)
+                strMaxVerticalDev = strMaxVerticalDev & "  " & MaximumVerticalDeviation(PermutationPass)
 
                 ' This counts passes at least as extreme as the observed sample, ties included.
                 ' Only the numerator of the p-value is built here. After a cancellation it covers
                 ' only the passes completed.
-                If MaximumVerticalDeviation(MODi) >= MaxVerticalDevMainSample Then pValueRecNumerator += 1
+                If MaximumVerticalDeviation(PermutationPass) >= MaxVerticalDevMainSample Then pValueRecNumerator += 1
 
                 If ShowWorkSpaceText Then
                     'Print the current permutation
@@ -508,7 +508,7 @@ Module modFunctions
 
                     With txtf_Permuted
                         .Text = .Text & vbNewLine & vbNewLine & frm.strLanguage_Permutation(71) & _
-                                Zero_A_String(MODi.ToString, T_Repetition.ToString.Length, -1) & _
+                                Zero_A_String(PermutationPass.ToString, T_Repetition.ToString.Length, -1) & _
                                 vbNewLine & tmpText.Text
                     End With
                 End If
@@ -542,7 +542,7 @@ Module modFunctions
         ' Plot lines start at index 1 because the loop below starts at the second data set (i =
         ' 1), while the legend loop restarts at 0. Both wrap at 5, so data set i gets ltyLine(i
         ' Mod 5) in the curves and in the legend alike. With six sets, the sixth reuses type 1.
-        ltyLineCount = 1
+        ltyLineIndex = 1
 
         With frm
             .mniRecCurve.Enabled = False        'Disable the menu
@@ -616,15 +616,15 @@ Module modFunctions
 
                     'For each data set set the color and the gray level
                     For i As Int32 = 1 To .DatasetLength - 1
-                        If ltyLineCount >= 5 Then ltyLineCount = 0
+                        If ltyLineIndex >= 5 Then ltyLineIndex = 0
                         ' The {i+3} placeholder receives i + 2, so the second data set (i = 1)
                         ' gets 3. {Odd_Nums} receives that set's line type.
-                        strARGraph(2) &= strTemp.Replace("{i+3}", (i + 2).ToString).Replace("{Odd_Nums}", ltyLine(ltyLineCount))
+                        strARGraph(2) &= strTemp.Replace("{i+3}", (i + 2).ToString).Replace("{Odd_Nums}", ltyLine(ltyLineIndex))
 
-                        ltyLineCount += 1
+                        ltyLineIndex += 1
                     Next
 
-                    ltyLineCount = 0
+                    ltyLineIndex = 0
                     ReadFile(strFunctions & .mniRecCurve.Name & "\[Graph] Footer Begining.txt", strARGraph(3), "ReadToEnd", 2)
                     'Correct the Legend format and appearance
                     For i As Int32 = 0 To .DatasetLength - 1
@@ -639,10 +639,10 @@ Module modFunctions
                     strARGraph(3) &= strTemp
 
                     For i As Int32 = 0 To .DatasetLength - 1
-                        If ltyLineCount >= 5 Then ltyLineCount = 0
-                        strARGraph(3) &= ltyLine(ltyLineCount) & ","
+                        If ltyLineIndex >= 5 Then ltyLineIndex = 0
+                        strARGraph(3) &= ltyLine(ltyLineIndex) & ","
 
-                        ltyLineCount += 1
+                        ltyLineIndex += 1
                     Next
 
                     strARGraph(3) = strARGraph(3).Substring(0, strARGraph(3).Length - 1)
