@@ -104,7 +104,7 @@ Public Class frmLocalErrorsDialog
                     Me.ColumnNames.Add(frm.dgvData.Columns(intActualColumn).HeaderText)
                 Next
                 ' The names are added as items rather than bound: under Mono a bound list selects
-                ' its first item whenever its selection is emptied, which added the actual column
+                ' its first item whenever its selection is emptied, which would add the actual column
                 ' to the predictions.
                 Me.lsbVariables.Items.AddRange(Me.ColumnNames.ToArray)
                 ' Clearing makes the defaults below the only selection.
@@ -352,9 +352,7 @@ Public Class frmLocalErrorsDialog
                                         ' minute 5 appear as "3" and "5".
                                         Me.sfdExport.FileName = "MRE " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
                                         Me.sfdExport.Filter = "StatREC File|*.RecC|Comma Separated File|*.csv|Text Files|*.txt|All Files|*.*"
-                                        Dim dlgReturn As DialogResult = Me.sfdExport.ShowDialog()
-
-                                        If dlgReturn = Windows.Forms.DialogResult.OK Then
+                                        If Me.sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                             Dim strDelimiter As String = ""
                                             If Me.sfdExport.FileName.ToLower.EndsWith(".csv") Then
                                                 strDelimiter = ","
@@ -373,8 +371,7 @@ Public Class frmLocalErrorsDialog
                                         Me.sfdExport.DefaultExt = ".RecC"
                                         Me.sfdExport.FileName = "MER " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
                                         Me.sfdExport.Filter = "StatREC File|*.RecC|Comma Separated File|*.csv|Text Files|*.txt|All Files|*.*"
-                                        Dim dlgReturn As DialogResult = Me.sfdExport.ShowDialog()
-                                        If dlgReturn = Windows.Forms.DialogResult.OK Then
+                                        If Me.sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                             Dim strDelimiter As String = ""
                                             If Me.sfdExport.FileName.ToLower.EndsWith(".csv") Then
                                                 strDelimiter = ","
@@ -393,8 +390,7 @@ Public Class frmLocalErrorsDialog
                                         Me.sfdExport.DefaultExt = ".RecC"
                                         Me.sfdExport.FileName = "AE " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
                                         Me.sfdExport.Filter = "StatREC File|*.RecC|Comma Separated File|*.csv|Text Files|*.txt|All Files|*.*"
-                                        Dim dlgReturn As DialogResult = Me.sfdExport.ShowDialog()
-                                        If dlgReturn = Windows.Forms.DialogResult.OK Then
+                                        If Me.sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                             Dim strDelimiter As String = ""
                                             If Me.sfdExport.FileName.ToLower.EndsWith(".csv") Then
                                                 strDelimiter = ","
@@ -414,8 +410,7 @@ Public Class frmLocalErrorsDialog
                                         Me.sfdExport.DefaultExt = ".RecC"
                                         Me.sfdExport.FileName = "RES " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
                                         Me.sfdExport.Filter = "StatREC File|*.RecC|Comma Separated File|*.csv|Text Files|*.txt|All Files|*.*"
-                                        Dim dlgReturn As DialogResult = Me.sfdExport.ShowDialog()
-                                        If dlgReturn = Windows.Forms.DialogResult.OK Then
+                                        If Me.sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                             Dim strDelimiter As String = ""
                                             If Me.sfdExport.FileName.ToLower.EndsWith(".csv") Then
                                                 strDelimiter = ","
@@ -434,8 +429,7 @@ Public Class frmLocalErrorsDialog
                                         Me.sfdExport.DefaultExt = ".RecC"
                                         Me.sfdExport.FileName = "SQE " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
                                         Me.sfdExport.Filter = "StatREC File|*.RecC|Comma Separated File|*.csv|Text Files|*.txt|All Files|*.*"
-                                        Dim dlgReturn As DialogResult = Me.sfdExport.ShowDialog()
-                                        If dlgReturn = Windows.Forms.DialogResult.OK Then
+                                        If Me.sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                             Dim strDelimiter As String = ""
                                             If Me.sfdExport.FileName.ToLower.EndsWith(".csv") Then
                                                 strDelimiter = ","
@@ -454,8 +448,7 @@ Public Class frmLocalErrorsDialog
                                         Me.sfdExport.DefaultExt = ".RecC"
                                         Me.sfdExport.FileName = "zRatio " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
                                         Me.sfdExport.Filter = "StatREC File|*.RecC|Comma Separated File|*.csv|Text Files|*.txt|All Files|*.*"
-                                        Dim dlgReturn As DialogResult = Me.sfdExport.ShowDialog()
-                                        If dlgReturn = Windows.Forms.DialogResult.OK Then
+                                        If Me.sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                             Dim strDelimiter As String = ""
                                             If Me.sfdExport.FileName.ToLower.EndsWith(".csv") Then
                                                 strDelimiter = ","
@@ -474,8 +467,7 @@ Public Class frmLocalErrorsDialog
                                         Me.sfdExport.DefaultExt = ".RecC"
                                         Me.sfdExport.FileName = "OverUnderEstimation " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
                                         Me.sfdExport.Filter = "StatREC File|*.RecC|Comma Separated File|*.csv|Text Files|*.txt|All Files|*.*"
-                                        Dim dlgReturn As DialogResult = Me.sfdExport.ShowDialog()
-                                        If dlgReturn = Windows.Forms.DialogResult.OK Then
+                                        If Me.sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                             Dim strDelimiter As String = ""
                                             If Me.sfdExport.FileName.ToLower.EndsWith(".csv") Then
                                                 strDelimiter = ","

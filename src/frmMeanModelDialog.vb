@@ -159,8 +159,7 @@ Public Class frmMeanModelDialog
                                 ' Date and time parts are not zero-padded.
                                 Me.sfdExport.FileName = "Mean Model " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
                                 Me.sfdExport.Filter = "StatREC File|*.RecC|Comma Separated File|*.csv|Text Files|*.txt|All Files|*.*"
-                                Dim Result As DialogResult = Me.sfdExport.ShowDialog()
-                                If Result = DialogResult.OK Then
+                                If Me.sfdExport.ShowDialog() = DialogResult.OK Then
                                     Dim strDelimiter As String = ""
                                     ' Only a .csv name gets a comma; every other extension passes
                                     ' an empty delimiter.

@@ -159,11 +159,8 @@ Public Class frmPartialComparisonDialog
 
         Dim NewValue = MinDecimal
 
-        Dim Successful = TypeBox(strLanguage_PartialComparisonDialog(18), NewValue, "", 0.01, 0.99, 0, 0, True)
-
-
         ' A failed prompt leaves the earlier value in the box.
-        If Successful = True Then
+        If TypeBox(strLanguage_PartialComparisonDialog(18), NewValue, "", 0.01, 0.99, 0, 0, True) Then
             txtPercentileValue.Text = NewValue
         End If
 
@@ -171,8 +168,7 @@ Public Class frmPartialComparisonDialog
 
     Private Sub txtReplicates_Enter_Click(sender As Object, e As EventArgs) Handles txtReplicates.Enter, txtReplicates.Click
         Dim NewValue As Decimal = -1
-        Dim Successful = TypeBox(strLanguage_PartialComparisonDialog(15), NewValue, "", 99, 99999, 0, 0, True)
-        If Successful = True Then
+        If TypeBox(strLanguage_PartialComparisonDialog(15), NewValue, "", 99, 99999, 0, 0, True) Then
             ' CInt rounds halves to even, so 998.5 becomes 998 and 999.5 becomes 1000.
             txtReplicates.Text = CInt(NewValue).ToString
         End If

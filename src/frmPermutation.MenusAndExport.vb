@@ -306,8 +306,6 @@ Partial Public Class frmPermutation
 
     Private Sub mniDatasetToText_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniDatasetToText.Click
         Try
-            Dim result As DialogResult
-
             sfdExport.FileName = ""
             sfdExport.InitialDirectory = strDataDir
             sfdExport.DefaultExt = ".txt"
@@ -315,8 +313,7 @@ Partial Public Class frmPermutation
             sfdExport.FileName = "Dataset " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
             sfdExport.Filter = "Text Files|*.txt|All Files|*.*" 'Filter
 
-            result = sfdExport.ShowDialog()
-            If result = Windows.Forms.DialogResult.OK Then
+            If sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' The .txt export is tab-separated.
                 Save_Datatable_To_csv(sfdExport.FileName, dtVariables, True, "", True, ControlChars.Tab, True)
             End If
@@ -330,16 +327,13 @@ Partial Public Class frmPermutation
 
     Private Sub mniDatasetToRecC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniDatasetToRecC.Click
         Try
-            Dim result As DialogResult
-
             sfdExport.FileName = ""
             sfdExport.InitialDirectory = strDataDir
             sfdExport.DefaultExt = ".RecC"
             sfdExport.FileName = "Dataset " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
             sfdExport.Filter = "Program's Files|*.RecC|All Files|*.*" 'Filter
 
-            result = sfdExport.ShowDialog()
-            If result = Windows.Forms.DialogResult.OK Then
+            If sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' The .RecC export uses the same tab-separated layout as the .txt export.
                 Save_Datatable_To_csv(sfdExport.FileName, dtVariables, True, "", True, ControlChars.Tab, True)
             End If
@@ -352,16 +346,13 @@ Partial Public Class frmPermutation
 
     Private Sub mniDatasetToCSV_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniDatasetToCSV.Click
         Try
-            Dim result As DialogResult
-
             sfdExport.FileName = ""
             sfdExport.InitialDirectory = strDataDir
             sfdExport.DefaultExt = ".csv"
             sfdExport.FileName = "Dataset " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
             sfdExport.Filter = "Comma-Separated Values Files|*.csv|All Files|*.*" 'Filter
 
-            result = sfdExport.ShowDialog()
-            If result = Windows.Forms.DialogResult.OK Then
+            If sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' The same writer as the other dataset exports, with a comma as separator.
                 Save_Datatable_To_csv(sfdExport.FileName, dtVariables, True, "", True, ","c, True)
             End If
@@ -376,8 +367,6 @@ Partial Public Class frmPermutation
 #Region "Export"
 
     Private Sub mniEOutputRTF_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniEOutputRTF.Click
-        Dim result As DialogResult
-
         sfdExport.FileName = ""
         sfdExport.InitialDirectory = strSaveDir
         sfdExport.DefaultExt = ".rtf"
@@ -386,8 +375,7 @@ Partial Public Class frmPermutation
         sfdExport.FileName = RemMniHotLetter(mniExportOutput) & " " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
         sfdExport.Filter = "Ritch Text Format|*.rtf|All Files|*.*" 'Filter
 
-        result = sfdExport.ShowDialog()
-        If result = Windows.Forms.DialogResult.OK Then
+        If sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' SaveFile with only a path writes RTF, keeping the formatting.
             rtbOutput.SaveFile(sfdExport.FileName)
             MsgBox(strLanguage_Permutation(80) & RemMniHotLetter(mniExportOutput) & strLanguage_Permutation(81) & sfdExport.FileName)
@@ -395,16 +383,13 @@ Partial Public Class frmPermutation
     End Sub
 
     Private Sub mniEOutputTXT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniEOutputTXT.Click
-        Dim result As DialogResult
-
         sfdExport.FileName = ""
         sfdExport.InitialDirectory = strSaveDir
         sfdExport.DefaultExt = ".txt"
         sfdExport.FileName = RemMniHotLetter(mniExportOutput) & " " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
         sfdExport.Filter = "Text Files|*.txt|All Files|*.*" 'Filter
 
-        result = sfdExport.ShowDialog()
-        If result = Windows.Forms.DialogResult.OK Then
+        If sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Encoding.Default is the system ANSI code page, so characters outside it may not be
             ' written as shown.
             WriteText(sfdExport.FileName, rtbOutput.Text, System.Text.Encoding.Default, "Write", False, 1, False, 1)
@@ -413,32 +398,26 @@ Partial Public Class frmPermutation
     End Sub
 
     Private Sub mniEWorkspaceTXT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniEWorkspaceTXT.Click
-        Dim result As DialogResult
-
         sfdExport.FileName = ""
         sfdExport.InitialDirectory = strSaveDir
         sfdExport.DefaultExt = ".txt"
         sfdExport.FileName = RemMniHotLetter(mniEWorkspaceWindow) & " " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
         sfdExport.Filter = "Text Files|*.txt|All Files|*.*" 'Filter
 
-        result = sfdExport.ShowDialog()
-        If result = Windows.Forms.DialogResult.OK Then
+        If sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
             WriteText(sfdExport.FileName, rtbWorkspace.Text, System.Text.Encoding.Default, "Write", False, 1, False, 1)
             MsgBox(strLanguage_Permutation(80) & RemMniHotLetter(mniEWorkspaceWindow) & strLanguage_Permutation(81) & sfdExport.FileName)
         End If
     End Sub
 
     Private Sub mniEWorkspaceRTF_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniEWorkspaceRTF.Click
-        Dim result As DialogResult
-
         sfdExport.FileName = ""
         sfdExport.InitialDirectory = strSaveDir
         sfdExport.DefaultExt = ".rtf"
         sfdExport.FileName = RemMniHotLetter(mniEWorkspaceWindow) & " " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
         sfdExport.Filter = "Rich Text Format|*.rtf|All Files|*.*" 'Filter
 
-        result = sfdExport.ShowDialog()
-        If result = Windows.Forms.DialogResult.OK Then
+        If sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
             rtbWorkspace.SaveFile(sfdExport.FileName)
             MsgBox(strLanguage_Permutation(80) & RemMniHotLetter(mniEWorkspaceWindow) & strLanguage_Permutation(81) & sfdExport.FileName)
         End If
@@ -446,16 +425,13 @@ Partial Public Class frmPermutation
 
 
     Private Sub mniEEverythingTXT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniEEverythingTXT.Click
-        Dim result As DialogResult
-
         sfdExport.FileName = ""
         sfdExport.InitialDirectory = strSaveDir
         sfdExport.DefaultExt = ".txt"
         sfdExport.FileName = RemMniHotLetter(mniExportEverything) & " " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
         sfdExport.Filter = "Text Files|*.txt|All Files|*.*" 'Filter
 
-        result = sfdExport.ShowDialog()
-        If result = Windows.Forms.DialogResult.OK Then
+        If sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Sections are joined in the order output, indices, workspace, with a blank line
             ' between each.
             WriteText(sfdExport.FileName, rtbOutput.Text & ControlChars.NewLine & ControlChars.NewLine & txtIndices.Text & ControlChars.NewLine & ControlChars.NewLine & rtbWorkspace.Text, System.Text.Encoding.Default, "Write", False, 1, False, 1)
@@ -465,7 +441,6 @@ Partial Public Class frmPermutation
 
 
     Private Sub mniEEverythingRTF_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mniEEverythingRTF.Click
-        Dim result As DialogResult
         Dim rtf As RichTextBox
         Dim rtfSeparator As RichTextBox
 
@@ -475,8 +450,7 @@ Partial Public Class frmPermutation
         sfdExport.FileName = RemMniHotLetter(mniExportEverything) & " " & Today.Year & "." & Today.Month & "." & Today.Day & " " & My.Computer.Clock.LocalTime.Hour & "." & My.Computer.Clock.LocalTime.Minute
         sfdExport.Filter = "Rich Text Format|*.rtf|All Files|*.*" 'Filter
 
-        result = sfdExport.ShowDialog()
-        If result = Windows.Forms.DialogResult.OK Then
+        If sfdExport.ShowDialog() = Windows.Forms.DialogResult.OK Then
             rtf = New RichTextBox
             rtfSeparator = New RichTextBox
 

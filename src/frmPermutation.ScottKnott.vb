@@ -142,10 +142,9 @@ Partial Public Class frmPermutation
         Dim xLimEnd As Decimal = 0
         If Not TypeBox(strLanguage_Permutation(146), xLimEnd, RemMniHotLetter(mniScottKnott), -1D, -1D, 0, 0, True) Then Exit Sub
 
-        Dim strSelectedPath As String = strFunctions & "Scott Knott Algorithm\[Main Graph] Graph for Clusters of ScottKnott Algorithm.r"
         ' The array alternates placeholder and value: "{xLabelText}" with the label, then
         ' "{xLimEnd}" with the limit. xLimEnd stays 0 unless the prompt sets it.
-        RSource(strSelectedPath, -1, {"{xLabelText}", xLabelText, "{xLimEnd}", xLimEnd.ToString}, True)
+        RSource(strFunctions & "Scott Knott Algorithm\[Main Graph] Graph for Clusters of ScottKnott Algorithm.r", -1, {"{xLabelText}", xLabelText, "{xLimEnd}", xLimEnd.ToString}, True)
     End Sub
 
     Private Sub mniScottKnottPredictionModelsRECCurves_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniScottKnottPredictionModelsRECCurves.Click
@@ -160,8 +159,7 @@ Partial Public Class frmPermutation
         Dim xLimEnd As Decimal = 0
         If Not TypeBox(strLanguage_Permutation(146), xLimEnd, RemMniHotLetter(mniScottKnott), -1D, -1D, 0, 0, True) Then Exit Sub
 
-        Dim strSelectedPath As String = strFunctions & "Scott Knott Algorithm\[Second Graph] Graph of Multiple Prediction Models.r"
-        RSource(strSelectedPath, -1, {"{xLabelText}", xLabelText, "{xLimEnd}", xLimEnd.ToString}, True)
+        RSource(strFunctions & "Scott Knott Algorithm\[Second Graph] Graph of Multiple Prediction Models.r", -1, {"{xLabelText}", xLabelText, "{xLimEnd}", xLimEnd.ToString}, True)
     End Sub
 
     Private Sub ColouriseScottKnottForMultipleComparisons()
@@ -326,8 +324,7 @@ Partial Public Class frmPermutation
         Dim xLimEnd As Decimal = 0
         If Not TypeBox(strLanguage_Permutation(146), xLimEnd, RemMniHotLetter(mniSKFactorsAffectingCost), -1D, -1D, 0, 0, True) Then Exit Sub
 
-        Dim strSelectedPath As String = strFunctions & "Factor affecting cost with Scott Knott Algorithm\[Graph Main] Graph for Clusters of ScottKnott Algorithm for Factor.R"
-        RSource(strSelectedPath, -1, {"{xLabelText}", xLabelText, "{xLimEnd}", xLimEnd.ToString}, True)
+        RSource(strFunctions & "Factor affecting cost with Scott Knott Algorithm\[Graph Main] Graph for Clusters of ScottKnott Algorithm for Factor.R", -1, {"{xLabelText}", xLabelText, "{xLimEnd}", xLimEnd.ToString}, True)
     End Sub
 
     Private Sub mniSKFactorsAffectingCostMultipleFactorLevelsGraph_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniSKFactorsAffectingCostMultipleFactorLevelsGraph.Click
@@ -342,8 +339,7 @@ Partial Public Class frmPermutation
         Dim xLimEnd As Decimal = 0
         If Not TypeBox(strLanguage_Permutation(146), xLimEnd, RemMniHotLetter(mniSKFactorsAffectingCost), -1D, -1D, 0, 0, True) Then Exit Sub
 
-        Dim strSelectedPath As String = strFunctions & "Factor affecting cost with Scott Knott Algorithm\[Graph Second] Graph of Multiple Factor Levels.r"
-        RSource(strSelectedPath, -1, {"{xLabelText}", xLabelText, "{xLimEnd}", xLimEnd.ToString}, True)
+        RSource(strFunctions & "Factor affecting cost with Scott Knott Algorithm\[Graph Second] Graph of Multiple Factor Levels.r", -1, {"{xLabelText}", xLabelText, "{xLimEnd}", xLimEnd.ToString}, True)
     End Sub
 
     Private Sub ColouriseSKFactorsAffectingCost()

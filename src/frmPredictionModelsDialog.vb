@@ -95,7 +95,6 @@ Public Class frmPredictionModelsDialog
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         Dim column As Integer
-        Dim NumberOfSelectedVariables As Integer = lstToVariablesIndexes.Count
 
         Try
             ' At least two columns must be loaded.

@@ -134,9 +134,7 @@ Public Class frmSKFactorAffectingCostDialog
 
         ' The value must lie between 0.1 and 0.99; on cancel the previous text is kept, and the
         ' read-only box is only filled here.
-        Dim success As Boolean = TypeBox(strLanguage_SKFactorAffectingCostDialog(18), result, "", 0.1D, 0.99D, 0, 0, True)
-
-        If success Then
+        If TypeBox(strLanguage_SKFactorAffectingCostDialog(18), result, "", 0.1D, 0.99D, 0, 0, True) Then
             txtConfidenceLevel.Text = result
         End If
 

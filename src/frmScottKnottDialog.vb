@@ -68,8 +68,7 @@ Public Class frmScottKnottDialog
     Private Sub txtConfidenceLevel_Enter_MouseClick(sender As Object, e As EventArgs) Handles txtConfidenceLevel.MouseClick, txtConfidenceLevel.Enter
         Dim value As Decimal = MinDecimal
         ' The text box is read-only, so this prompt is the only way to set the level.
-        Dim result As Boolean = TypeBox(strLanguage_ScottKnottDialog(11), value, "", 0.1D, 0.99D, 0, 0, True)
-        If result = True Then
+        If TypeBox(strLanguage_ScottKnottDialog(11), value, "", 0.1D, 0.99D, 0, 0, True) Then
             txtConfidenceLevel.Text = value
         End If
     End Sub

@@ -29,9 +29,8 @@ Public Class frmSuggestionAndComplaint
 
         Dim strBody As String = lblType.Text & " " & cbType.Text & vbCrLf & lblCategory.Text & " " & cbCategory.Text & vbCrLf &
             lblName.Text & " " & txtName.Text.Trim & vbCrLf & lblEmail.Text & " " & txtEmail.Text.Trim & vbCrLf & vbCrLf & txtMessage.Text
-        Dim att(-1) As String
         Me.Cursor = Cursors.WaitCursor
-        Dim isEmailSent As Boolean = SendEmail(strBody, False, DecypherToText(My.Settings.mFrom, MailSettingsCipherLevel), DecypherToText(My.Settings.mPW, MailSettingsCipherLevel), DecypherToText(My.Settings.mTo, MailSettingsCipherLevel), DecypherToText(My.Settings.mClientHost, MailSettingsCipherLevel), att, cbType.Text & ": ", My.Settings.mSSL, False, My.Settings.mPort)
+        Dim isEmailSent As Boolean = SendEmail(strBody, False, DecypherToText(My.Settings.mFrom, MailSettingsCipherLevel), DecypherToText(My.Settings.mPW, MailSettingsCipherLevel), DecypherToText(My.Settings.mTo, MailSettingsCipherLevel), DecypherToText(My.Settings.mClientHost, MailSettingsCipherLevel), New String() {}, cbType.Text & ": ", My.Settings.mSSL, False, My.Settings.mPort)
         Me.Cursor = Cursors.Default
 
         If isEmailSent Then

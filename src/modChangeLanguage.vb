@@ -236,10 +236,10 @@ Module modChangeLanguage
     ''' ----------------------------------------------------------------------------------------------------
     Public Sub About_Language(ByVal frm As frmAbout)
         With frm
-            Dim strLanguage As String() = ReadFile(strLanguageFolders & CurrentLanguage & "\" & .Name.ToString & ".lng", .strLanguage_About, "ReadToEnd", False, 1)
+            Dim strLanguage As String() = ReadFile(strLanguageFolders & CurrentLanguage & "\" & .Name & ".lng", .strLanguage_About, "ReadToEnd", False, 1)
             ' Fills txtCredits before the prefix is added below. It sits above On Error Resume
             ' Next, so any error it raises reaches the caller.
-            ReadFile(strLanguageFolders & CurrentLanguage & "\" & .Name.ToString & "_Textbox.lng", .txtCredits, "ReadToEnd", False, 1, False)
+            ReadFile(strLanguageFolders & CurrentLanguage & "\" & .Name & "_Textbox.lng", .txtCredits, "ReadToEnd", False, 1, False)
             On Error Resume Next
             .lblAssemblyName.Text = strLanguage(1)
             .lblCompanyName.Text = strLanguage(2)

@@ -3,7 +3,6 @@ Imports System.Text
 Imports Microsoft.Win32
 
 Module modFunctions
-    Private Const SIZE_OF_DOUBLE As Int32 = 8
     ''' <summary>
     ''' This is the target character count for printed permutation values: integer digits with sign,
     ''' plus decimals.
@@ -23,7 +22,6 @@ Module modFunctions
     ''' </summary>
     Public PermutationPass As Integer = 0
 
-    Private RandomNumber As Integer
     ''' <summary>
     ''' One shared generator, seeded once, so rapid successive passes do not restart the same
     ''' sequence.
@@ -115,11 +113,11 @@ Module modFunctions
     ''' package loads.
     ''' </summary>
     Sub DownloadRLibraries(ByVal LibraryNames() As String, Optional ByVal ForceDownload As Boolean = False)
-        Dim strArPath As String = strFunctions & "Downloaded Libraries.ini"
-        Dim lstDownloaded As List(Of String) = ReadFile(strArPath, New String() {}, "ReadToEnd", False, 1).ToList
+        Dim strListPath As String = strFunctions & "Downloaded Libraries.ini"
+        Dim lstDownloaded As List(Of String) = ReadFile(strListPath, New String() {}, "ReadToEnd", False, 1).ToList
 
         For Each Library As String In LibraryNames
-            If ForceDownload OrElse FindIndex(Library, lstDownloaded.ToList, False) = -1 Then
+            If ForceDownload OrElse FindIndex(Library, lstDownloaded, False) = -1 Then
                 ' The positional arguments are the package name, the library path (.libPaths())
                 ' and the repository URL.
                 Rdo.Evaluate("install.packages(""" & Library & """,.libPaths(), ""http://cran.us.r-project.org"")")
@@ -129,7 +127,7 @@ Module modFunctions
             End If
         Next
 
-        WriteText(strFunctions & "Downloaded Libraries.ini", ArrayBox(lstDownloaded, vbCrLf), System.Text.Encoding.UTF8, "Write", False, 1, False, 1)
+        WriteText(strListPath, ArrayBox(lstDownloaded, vbCrLf), System.Text.Encoding.UTF8, "Write", False, 1, False, 1)
     End Sub
 
     Public Sub Clear_Aux_Files()
@@ -392,7 +390,6 @@ Module modFunctions
                                         ByVal n_NumberOfErrors As Int32, ByRef MaximumVerticalDeviation() As Double, _
                                         ByRef pValueRecNumerator As Double, ByVal MaxVerticalDevMainSample As Double, _
                                         ByRef txtf_Permuted As TextBox, ByRef strMaxVerticalDev As String, ByVal DatasetNames() As String, ByRef G_PermutationIndices(,) As Boolean)
-        Dim tmp As Integer
         Dim dblSwap As Double
         Dim strAR As String()
 
@@ -414,8 +411,7 @@ Module modFunctions
                 ' Progress is the share of passes done, plus one. With T_Repetition = 1000 the
                 ' first pass gives CInt(2 / 1001 * 100) + 1 = 1 and the last gives 100 + 1 = 101,
                 ' so the setter receives values up to 101.
-                tmp = CInt(CDec((PermutationPass + 1) / (T_Repetition + 1)) * 100) + 1
-                frm.SetPBPermutationValue(tmp)
+                frm.SetPBPermutationValue(CInt(CDec((PermutationPass + 1) / (T_Repetition + 1)) * 100) + 1)
 
                 ReDim strAR(n_NumberOfErrors)
                 strAR(0) = vbTab & DatasetNames(FirstSetIndex) & vbTab & vbTab & DatasetNames(SecondSetIndex)
@@ -430,9 +426,7 @@ Module modFunctions
                 For i As Int32 = 0 To n_NumberOfErrors - 1
                     ' Next(2) yields 0 or 1, so each pair is swapped independently with
                     ' probability one half. True in G_PermutationIndices marks a swapped pair.
-                    RandomNumber = RandomClass.Next(2)
-
-                    If RandomNumber = 0 Then
+                    If RandomClass.Next(2) = 0 Then
                         G_PermutationIndices(i, PermutationPass) = False
                     Else
                         G_PermutationIndices(i, PermutationPass) = True
@@ -526,7 +520,6 @@ Module modFunctions
 #End Region
 
     Public Sub fncPermutationDistribution()
-        Dim strEmpty As String = String.Empty
         RSource(strFunctions & "[Graph] Permutation Distribution.txt", 2, , True)
     End Sub
 
@@ -577,7 +570,7 @@ Module modFunctions
             'Write the String in order to source successfully
             WriteText(strFunctions & "AuxiliaryString", ArrayBox(False, "", 1, False, strARFunction, False, vbTab), System.Text.Encoding.Default, "Write", False, 1, False, 1)
 
-            'Source; Expanded but OK.
+            'Source
             RSource(strFunctions & "AuxiliaryString", , , True)
 
             '====================================================
@@ -605,7 +598,6 @@ Module modFunctions
                 Dim xlimEnd As Decimal
 
                 If TypeBox(.strLanguage_Permutation(97), xlimBegin, xlimEnd, False, RemMniHotLetter(.mniPredictionModels), -1, -1, 0, 0, True) Then
-                    Dim minErrror As Double = Double.MinValue
 
                     ' The label and limits go into the R code verbatim.
                     strARGraph(1) = strARGraph(1).Replace(("{Filled_By_User}"), strYLab)
@@ -616,7 +608,7 @@ Module modFunctions
 
                     'For each data set set the color and the gray level
                     For i As Int32 = 1 To .DatasetLength - 1
-                        If ltyLineIndex >= 5 Then ltyLineIndex = 0
+                        If ltyLineIndex >= ltyLine.Length Then ltyLineIndex = 0
                         ' The {i+3} placeholder receives i + 2, so the second data set (i = 1)
                         ' gets 3. {Odd_Nums} receives that set's line type.
                         strARGraph(2) &= strTemp.Replace("{i+3}", (i + 2).ToString).Replace("{Odd_Nums}", ltyLine(ltyLineIndex))
@@ -639,7 +631,7 @@ Module modFunctions
                     strARGraph(3) &= strTemp
 
                     For i As Int32 = 0 To .DatasetLength - 1
-                        If ltyLineIndex >= 5 Then ltyLineIndex = 0
+                        If ltyLineIndex >= ltyLine.Length Then ltyLineIndex = 0
                         strARGraph(3) &= ltyLine(ltyLineIndex) & ","
 
                         ltyLineIndex += 1
